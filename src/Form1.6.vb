@@ -1,0 +1,453 @@
+Imports System.Runtime.InteropServices
+
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    ' Declare the API as Shared so we do not need an instance
+    ' of the class before calling the method.
+    <DllImport("vzdapi.dll", EntryPoint:="DapiSpeak", ExactSpelling:=True, CharSet:=CharSet.Ansi, SetLastError:=True)> _
+    Private Shared Function DapiSpeak(<MarshalAs(UnmanagedType.VBByRefStr)> ByRef txt As String, ByVal Timeout As Integer) As Boolean
+    End Function
+
+
+    Private Sub ListTopAndDPWinnersToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ListTopAndDPWinnersToolStripMenuItem.Click
+        ' These are re-read from settings on every click, so changed settings take effect on the
+        ' next announcement; the delete handler reuses the TalkDelay value set here.
+        TalkDelay = My.Settings.TalkDelay
+        ESPDelay = My.Settings.ESPDelay
+        TopNumPlayers = My.Settings.TopNumPlayers
+        ' With no players, the method returns before anything is spoken, so the DP winners are not
+        ' announced either.
+        If ListView1.Items.Count = 0 Then
+            Dim message As String = "No players in the list!"
+            Dim caption As String = "Players not found!"
+            Dim buttons As MessageBoxButtons = MessageBoxButtons.OK
+            Dim result As DialogResult
+            ' Display the MessageBox.
+            result = MessageBox.Show(message, caption, buttons, MessageBoxIcon.Warning)
+            Return
+        End If
+
+        ' Only the exact values 1 to 5 have a block, and at most one of them runs; any other
+        ' setting skips the top list and goes straight to the DP winners.
+        If My.Settings.TopNumPlayers = 3 Then
+            Dim Sp = "The Top " & My.Settings.TopNumPlayers & " Winners are... "
+            DapiSpeak(Sp, 5000)
+            Module1.Delay(TalkDelay)
+            ' Any exception in this block, including a score that CInt cannot parse, ends this
+            ' list early with a message box; the DP winners are still announced afterwards.
+            Try
+                Dim arLst As ArrayList = New ArrayList()
+                Dim lstItem As ListViewItem
+                Dim lstView As ListView = New ListView()
+                Dim hsTop As Dictionary(Of Integer, Integer) = New Dictionary(Of Integer, Integer)()
+
+                ' Column 2 holds the score and must be numeric text. hsTop counts how many players
+                ' share each score, so 25, 25, 10 gives {25:2, 10:1}.
+                For Each lstItem In ListView1.Items
+                    arLst.Add(CInt(lstItem.SubItems.Item(2).Text))
+                    ' Clones go into a scratch ListView so the removals below never touch
+                    ' ListView1.
+                    lstView.Items.Add(lstItem.Clone)
+                    If hsTop.ContainsKey(CInt(lstItem.SubItems.Item(2).Text)) Then
+                        Dim tot As Integer = hsTop.Item(CInt(lstItem.SubItems.Item(2).Text))
+                        tot = tot + 1
+                        hsTop.Item(CInt(lstItem.SubItems.Item(2).Text)) = tot
+                    Else
+                        hsTop.Add(CInt(lstItem.SubItems.Item(2).Text), 1)
+                    End If
+                Next
+
+                ' Sort then Reverse gives descending order: 10, 25, 7, 25 becomes 25, 25, 10, 7.
+                arLst.Sort()
+                arLst.Reverse()
+
+                Dim highscore As Integer = 0, i As Integer, placerCount As Integer = 0
+                Dim arrayListPlaces As List(Of String) = New List(Of String)
+                For i = 0 To arLst.Count - 1
+                    ' The match is exact on the item text or any subitem, searched from the start.
+                    ' Removing each found item lets the next player with the same score be found
+                    ' rather than the same one again.
+                    Dim itm As ListViewItem = lstView.FindItemWithText(arLst(i).ToString(), True, 0, False)
+                    lstView.Items.RemoveAt(itm.Index)
+                    ' placerCount counts distinct scores, not players, so tied players share a
+                    ' place. For scores 25, 25, 10, 7 the places are 1, 1, 2, 3, and a Top 2 list
+                    ' announces three players.
+                    If (highscore <> CInt(arLst(i))) Then
+                        highscore = CInt(arLst(i))
+                        placerCount = placerCount + 1
+                    End If
+
+                    If (placerCount = 1) Then
+                        arrayListPlaces.Add(itm.SubItems(0).Text & " = " & itm.SubItems.Item(2).Text)
+                    End If
+                    If (placerCount = 2) Then
+                        arrayListPlaces.Add(itm.SubItems(0).Text & " = " & itm.SubItems.Item(2).Text)
+
+                    End If
+                    If (placerCount = 3) Then
+                        arrayListPlaces.Add(itm.SubItems(0).Text & " = " & itm.SubItems.Item(2).Text)
+                    End If
+                Next
+                For Each item As String In arrayListPlaces
+                    ' The score is read back from the text after the first "=", so a name
+                    ' containing "=" would break this lookup.
+                    Dim hsChk As String() = item.Split(New Char() {"="c})
+                    Dim valueInt As Integer = hsTop.Item(CInt(hsChk(1).Trim()))
+                    ' A count above 1 means another player holds the same score, so "tie" is
+                    ' appended.
+                    If valueInt > 1 Then
+                        Sp = item & "  tie"
+                        DapiSpeak(Sp, 5000)
+                        Module1.Delay(TalkDelay)
+                    Else
+                        DapiSpeak(item, 5000)
+                        Module1.Delay(TalkDelay)
+                    End If
+                Next
+                Sp = "** End of List **"
+                DapiSpeak(Sp, 5000)
+                ' This pause uses 1 instead of TalkDelay, so it is shorter than the gaps between
+                ' names whenever TalkDelay is above 1.
+                Module1.Delay(1)
+
+            Catch ex As Exception
+                MessageBox.Show("Error reading file." & ex.Message)
+            End Try
+        End If
+        ' This block matches the Top 3 block apart from also keeping place 4.
+        If My.Settings.TopNumPlayers = 4 Then
+            Dim Sp = "The Top " & My.Settings.TopNumPlayers & " Winners are... "
+            DapiSpeak(Sp, 5000)
+            Module1.Delay(TalkDelay)
+            Try
+                Dim arLst As ArrayList = New ArrayList()
+                Dim lstItem As ListViewItem
+                Dim lstView As ListView = New ListView()
+                Dim hsTop As Dictionary(Of Integer, Integer) = New Dictionary(Of Integer, Integer)()
+
+                For Each lstItem In ListView1.Items
+                    arLst.Add(CInt(lstItem.SubItems.Item(2).Text))
+                    lstView.Items.Add(lstItem.Clone)
+                    If hsTop.ContainsKey(CInt(lstItem.SubItems.Item(2).Text)) Then
+                        Dim tot As Integer = hsTop.Item(CInt(lstItem.SubItems.Item(2).Text))
+                        tot = tot + 1
+                        hsTop.Item(CInt(lstItem.SubItems.Item(2).Text)) = tot
+                    Else
+                        hsTop.Add(CInt(lstItem.SubItems.Item(2).Text), 1)
+                    End If
+                Next
+
+                arLst.Sort()
+                arLst.Reverse()
+
+                Dim highscore As Integer = 0, i As Integer, placerCount As Integer = 0
+                Dim arrayListPlaces As List(Of String) = New List(Of String)
+                For i = 0 To arLst.Count - 1
+                    Dim itm As ListViewItem = lstView.FindItemWithText(arLst(i).ToString(), True, 0, False)
+                    lstView.Items.RemoveAt(itm.Index)
+                    If (highscore <> CInt(arLst(i))) Then
+                        highscore = CInt(arLst(i))
+                        placerCount = placerCount + 1
+                    End If
+
+                    If (placerCount = 1) Then
+                        arrayListPlaces.Add(itm.SubItems(0).Text & " = " & itm.SubItems.Item(2).Text)
+                    End If
+                    If (placerCount = 2) Then
+                        arrayListPlaces.Add(itm.SubItems(0).Text & " = " & itm.SubItems.Item(2).Text)
+
+                    End If
+                    If (placerCount = 3) Then
+                        arrayListPlaces.Add(itm.SubItems(0).Text & " = " & itm.SubItems.Item(2).Text)
+                    End If
+                    If (placerCount = 4) Then
+                        arrayListPlaces.Add(itm.SubItems(0).Text & " = " & itm.SubItems.Item(2).Text)
+                    End If
+                Next
+                For Each item As String In arrayListPlaces
+                    Dim hsChk As String() = item.Split(New Char() {"="c})
+                    Dim valueInt As Integer = hsTop.Item(CInt(hsChk(1).Trim()))
+                    If valueInt > 1 Then
+                        Sp = item & "  tie"
+                        DapiSpeak(Sp, 5000)
+                        Module1.Delay(TalkDelay)
+                    Else
+                        DapiSpeak(item, 5000)
+                        Module1.Delay(TalkDelay)
+                    End If
+                Next
+                Sp = "** End of List **"
+                DapiSpeak(Sp, 5000)
+                Module1.Delay(1)
+
+            Catch ex As Exception
+                MessageBox.Show("Error reading file." & ex.Message)
+            End Try
+        End If
+        ' This block matches the Top 3 block apart from also keeping places 4 and 5.
+        If My.Settings.TopNumPlayers = 5 Then
+            Dim Sp = "The Top " & My.Settings.TopNumPlayers & " Winners are... "
+            DapiSpeak(Sp, 5000)
+            Module1.Delay(TalkDelay)
+            Try
+                Dim arLst As ArrayList = New ArrayList()
+                Dim lstItem As ListViewItem
+                Dim lstView As ListView = New ListView()
+                Dim hsTop As Dictionary(Of Integer, Integer) = New Dictionary(Of Integer, Integer)()
+
+                For Each lstItem In ListView1.Items
+                    arLst.Add(CInt(lstItem.SubItems.Item(2).Text))
+                    lstView.Items.Add(lstItem.Clone)
+                    If hsTop.ContainsKey(CInt(lstItem.SubItems.Item(2).Text)) Then
+                        Dim tot As Integer = hsTop.Item(CInt(lstItem.SubItems.Item(2).Text))
+                        tot = tot + 1
+                        hsTop.Item(CInt(lstItem.SubItems.Item(2).Text)) = tot
+                    Else
+                        hsTop.Add(CInt(lstItem.SubItems.Item(2).Text), 1)
+                    End If
+                Next
+
+                arLst.Sort()
+                arLst.Reverse()
+
+                Dim highscore As Integer = 0, i As Integer, placerCount As Integer = 0
+                Dim arrayListPlaces As List(Of String) = New List(Of String)
+                For i = 0 To arLst.Count - 1
+                    Dim itm As ListViewItem = lstView.FindItemWithText(arLst(i).ToString(), True, 0, False)
+                    lstView.Items.RemoveAt(itm.Index)
+                    If (highscore <> CInt(arLst(i))) Then
+                        highscore = CInt(arLst(i))
+                        placerCount = placerCount + 1
+                    End If
+
+                    If (placerCount = 1) Then
+                        arrayListPlaces.Add(itm.SubItems(0).Text & " = " & itm.SubItems.Item(2).Text)
+                    End If
+                    If (placerCount = 2) Then
+                        arrayListPlaces.Add(itm.SubItems(0).Text & " = " & itm.SubItems.Item(2).Text)
+
+                    End If
+                    If (placerCount = 3) Then
+                        arrayListPlaces.Add(itm.SubItems(0).Text & " = " & itm.SubItems.Item(2).Text)
+                    End If
+                    If (placerCount = 4) Then
+                        arrayListPlaces.Add(itm.SubItems(0).Text & " = " & itm.SubItems.Item(2).Text)
+                    End If
+                    If (placerCount = 5) Then
+                        arrayListPlaces.Add(itm.SubItems(0).Text & " = " & itm.SubItems.Item(2).Text)
+                    End If
+                Next
+                For Each item As String In arrayListPlaces
+                    Dim hsChk As String() = item.Split(New Char() {"="c})
+                    Dim valueInt As Integer = hsTop.Item(CInt(hsChk(1).Trim()))
+                    If valueInt > 1 Then
+                        Sp = item & "  tie"
+                        DapiSpeak(Sp, 5000)
+                        Module1.Delay(TalkDelay)
+                    Else
+                        DapiSpeak(item, 5000)
+                        Module1.Delay(TalkDelay)
+                    End If
+                Next
+                Sp = "** End of List **"
+                DapiSpeak(Sp, 5000)
+                Module1.Delay(1)
+
+            Catch ex As Exception
+                MessageBox.Show("Error reading file." & ex.Message)
+            End Try
+        End If
+        ' This block matches the Top 3 block but keeps only places 1 and 2.
+        If My.Settings.TopNumPlayers = 2 Then
+            Dim Sp = "The Top " & My.Settings.TopNumPlayers & " Winners are... "
+            DapiSpeak(Sp, 5000)
+            Module1.Delay(TalkDelay)
+            Try
+                Dim arLst As ArrayList = New ArrayList()
+                Dim lstItem As ListViewItem
+                Dim lstView As ListView = New ListView()
+                Dim hsTop As Dictionary(Of Integer, Integer) = New Dictionary(Of Integer, Integer)()
+
+                For Each lstItem In ListView1.Items
+                    arLst.Add(CInt(lstItem.SubItems.Item(2).Text))
+                    lstView.Items.Add(lstItem.Clone)
+                    If hsTop.ContainsKey(CInt(lstItem.SubItems.Item(2).Text)) Then
+                        Dim tot As Integer = hsTop.Item(CInt(lstItem.SubItems.Item(2).Text))
+                        tot = tot + 1
+                        hsTop.Item(CInt(lstItem.SubItems.Item(2).Text)) = tot
+                    Else
+                        hsTop.Add(CInt(lstItem.SubItems.Item(2).Text), 1)
+                    End If
+                Next
+
+                arLst.Sort()
+                arLst.Reverse()
+
+                Dim highscore As Integer = 0, i As Integer, placerCount As Integer = 0
+                Dim arrayListPlaces As List(Of String) = New List(Of String)
+                For i = 0 To arLst.Count - 1
+                    Dim itm As ListViewItem = lstView.FindItemWithText(arLst(i).ToString(), True, 0, False)
+                    lstView.Items.RemoveAt(itm.Index)
+                    If (highscore <> CInt(arLst(i))) Then
+                        highscore = CInt(arLst(i))
+                        placerCount = placerCount + 1
+                    End If
+
+                    If (placerCount = 1) Then
+                        arrayListPlaces.Add(itm.SubItems(0).Text & " = " & itm.SubItems.Item(2).Text)
+                    End If
+                    If (placerCount = 2) Then
+                        arrayListPlaces.Add(itm.SubItems(0).Text & " = " & itm.SubItems.Item(2).Text)
+
+                    End If
+                Next
+                For Each item As String In arrayListPlaces
+                    Dim hsChk As String() = item.Split(New Char() {"="c})
+                    Dim valueInt As Integer = hsTop.Item(CInt(hsChk(1).Trim()))
+                    If valueInt > 1 Then
+                        Sp = item & "  tie"
+                        DapiSpeak(Sp, 5000)
+                        Module1.Delay(TalkDelay)
+                    Else
+                        DapiSpeak(item, 5000)
+                        Module1.Delay(TalkDelay)
+                    End If
+                Next
+                Sp = "** End of List **"
+                DapiSpeak(Sp, 5000)
+                Module1.Delay(1)
+
+            Catch ex As Exception
+                MessageBox.Show("Error reading file." & ex.Message)
+            End Try
+        End If
+        ' This block keeps only place 1, though every player tied for it is still announced.
+        If My.Settings.TopNumPlayers = 1 Then
+            Dim Sp = "The Top " & My.Settings.TopNumPlayers & " Winner is... "
+            DapiSpeak(Sp, 5000)
+            Module1.Delay(TalkDelay)
+            Try
+                Dim arLst As ArrayList = New ArrayList()
+                Dim lstItem As ListViewItem
+                Dim lstView As ListView = New ListView()
+                Dim hsTop As Dictionary(Of Integer, Integer) = New Dictionary(Of Integer, Integer)()
+
+                For Each lstItem In ListView1.Items
+                    arLst.Add(CInt(lstItem.SubItems.Item(2).Text))
+                    lstView.Items.Add(lstItem.Clone)
+                    If hsTop.ContainsKey(CInt(lstItem.SubItems.Item(2).Text)) Then
+                        Dim tot As Integer = hsTop.Item(CInt(lstItem.SubItems.Item(2).Text))
+                        tot = tot + 1
+                        hsTop.Item(CInt(lstItem.SubItems.Item(2).Text)) = tot
+                    Else
+                        hsTop.Add(CInt(lstItem.SubItems.Item(2).Text), 1)
+                    End If
+                Next
+
+                arLst.Sort()
+                arLst.Reverse()
+
+                Dim highscore As Integer = 0, i As Integer, placerCount As Integer = 0
+                Dim arrayListPlaces As List(Of String) = New List(Of String)
+                For i = 0 To arLst.Count - 1
+                    Dim itm As ListViewItem = lstView.FindItemWithText(arLst(i).ToString(), True, 0, False)
+                    lstView.Items.RemoveAt(itm.Index)
+                    If (highscore <> CInt(arLst(i))) Then
+                        highscore = CInt(arLst(i))
+                        placerCount = placerCount + 1
+                    End If
+
+                    If (placerCount = 1) Then
+                        arrayListPlaces.Add(itm.SubItems(0).Text & " = " & itm.SubItems.Item(2).Text)
+                    End If
+                Next
+                For Each item As String In arrayListPlaces
+                    Dim hsChk As String() = item.Split(New Char() {"="c})
+                    Dim valueInt As Integer = hsTop.Item(CInt(hsChk(1).Trim()))
+                    If valueInt > 1 Then
+                        Sp = item & "  tie"
+                        DapiSpeak(Sp, 5000)
+                        Module1.Delay(TalkDelay)
+                    Else
+                        DapiSpeak(item, 5000)
+                        Module1.Delay(TalkDelay)
+                    End If
+                Next
+                Sp = "** End of List **"
+                DapiSpeak(Sp, 5000)
+                Module1.Delay(1)
+
+            Catch ex As Exception
+                MessageBox.Show("Error reading file." & ex.Message)
+            End Try
+        End If
+        ' Reaching this check means the top list has already been spoken, so an empty DP list only
+        ' stops the second part.
+        If list.count = 0 Then
+            Dim message As String = "No players have been called!"
+            Dim caption As String = "Players not found!"
+            Dim buttons As MessageBoxButtons = MessageBoxButtons.OK
+            Dim result As DialogResult
+            ' Display the MessageBox.
+            result = MessageBox.Show(message, caption, buttons, MessageBoxIcon.Warning)
+            Return
+        End If
+        Dim S1 = "The DP Winners are... "
+        DapiSpeak(S1, 5000)
+        Module1.Delay(TalkDelay)
+        For Each Player In list
+            Dim Stp As String = Player
+            ' Only the field before the first "|" is spoken; any other fields are ignored here.
+            Dim Variable As String() = Stp.Split(New Char() {"|"c})
+            DapiSpeak(Variable(0), 5000)
+            Module1.Delay(TalkDelay)
+        Next
+        S1 = "** End of List **"
+        DapiSpeak(S1, 5000)
+    End Sub
+
+    Private Sub DeletePlayerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeletePlayerToolStripMenuItem.Click
+
+        ' There is no Return here, so the code below still runs with nothing selected: the loop
+        ' does nothing, and the header and scores are refreshed anyway.
+        If ListView1.SelectedItems.Count < 1 Then
+            Dim ms As String = "No player is selected to delete!"
+            Dim cz As String = "No Selected Player!"
+            Dim btn As MessageBoxButtons = MessageBoxButtons.OK
+            Dim rult As DialogResult
+            ' Display the MessageBox.
+            rult = MessageBox.Show(ms, cz, btn, MessageBoxIcon.Warning)
+        End If
+
+        ' Each selected player is confirmed one at a time; answering No keeps that player and
+        ' moves on to the next one.
+        For Each listitem As ListViewItem In ListView1.SelectedItems
+            Dim ms As String = "Are you sure you want to delete " & listitem.Text & "?"
+            Dim cz As String = "Delete Player?"
+            Dim btn As MessageBoxButtons = MessageBoxButtons.YesNo
+            Dim rult As DialogResult
+            ' Display the MessageBox.
+            rult = MessageBox.Show(ms, cz, btn, MessageBoxIcon.Question)
+            If rult = DialogResult.Yes Then
+                listitem.Remove()
+                ' The removed item object is still held here, so its Text can be spoken after
+                ' removal.
+                Dim stmp As String = "x " & listitem.Text & " has been deleted from the game x"
+                DapiSpeak(stmp, 5000)
+                Module1.Delay(TalkDelay)
+            End If
+        Next
+
+        ' The header shows the remaining count, e.g. "Players 4" after one of five players is
+        ' deleted.
+        ListView1.Columns(0).Text = "Players " & ListView1.Items.Count
+
+        ' AddScores is skipped while no player decks are recorded.
+        If (dicPlayerDeck.Count > 0) Then
+            AddScores()
+        End If
+
+    End Sub
+
+End Class
