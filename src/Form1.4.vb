@@ -3,20 +3,6 @@ Imports System.IO
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Declare Function DapiGetText Lib "vzdapi.dll" (
-        ByVal Buffer As String,
-        ByVal length As Integer,
-        ByVal Timeout As Integer) As String
-
-    Private Declare Function DapiSpeak Lib "vzdapi.dll" (
-        ByVal txt As String,
-        ByVal Timeout As Integer) As Boolean
-
-    Private Declare Function DapiESP Lib "vzdapi.dll" (
-        ByVal Avatar As String,
-        ByVal txt As String,
-        ByVal Timeout As Integer) As Boolean
-
     Private Sub btnGetRegisters_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnGetRegisters.MouseClick
         ' With ascending sorting, ListView1 keeps its items ordered by name text. The save loop
         ' walks Items in that order, so the file lists players alphabetically, not in sign-up

@@ -2,16 +2,6 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
 
-#Region "Imports"
-
-    ''' <summary>
-    ''' Declare without Ansi or Unicode marshals txt as an ANSI string. The Boolean result is never
-    ''' checked in this form, so a failed call still moves on to the next line.
-    ''' </summary>
-    Private Declare Function DapiSpeak Lib "vzdapi.dll" (ByVal txt As String, ByVal Timeout As Integer) As Boolean
-
-#End Region
-
     ''' <summary>
     ''' Announces the top scores by speech. Ranking is dense: "top N" means the N highest distinct
     ''' scores, so more than N players can be read out when scores tie. Names come from the first

@@ -3,13 +3,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    ' Declare the API as Shared so we do not need an instance
-    ' of the class before calling the method.
-    <DllImport("vzdapi.dll", EntryPoint:="DapiSpeak", ExactSpelling:=True, CharSet:=CharSet.Ansi, SetLastError:=True)> _
-    Private Shared Function DapiSpeak(<MarshalAs(UnmanagedType.VBByRefStr)> ByRef txt As String, ByVal Timeout As Integer) As Boolean
-    End Function
-
-
     Private Sub ListTopAndDPWinnersToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ListTopAndDPWinnersToolStripMenuItem.Click
         ' These are re-read from settings on every click, so changed settings take effect on the
         ' next announcement; the delete handler reuses the TalkDelay value set here.
