@@ -322,6 +322,18 @@ Partial Public Class Form1
         End If
     End Sub
 
+    ''' <summary>
+    ''' Picks the round's last character, a letter other than the last round's. Players echo it in
+    ''' their results, and it is saved so that Recover brings it back.
+    ''' </summary>
+    Sub RandomLastCharacter()
+        Do
+            StopTheBusLastCharacter = Chr(rand.Next(Asc("A"), Asc("Z") + 1))
+        Loop While StopTheBusLastCharacter = My.Settings.LastCharacter
+        My.Settings.LastCharacter = StopTheBusLastCharacter
+        My.Settings.Save()
+    End Sub
+
     Private Sub TimerCancelESPMail_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerCancelESPMail.Tick
 
         Dim notepad As IntPtr
