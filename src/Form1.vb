@@ -89,14 +89,14 @@ Partial Public Class Form1
     Private Declare Function DapiStop Lib "vzdapi.dll" () As Integer
     Private Declare Function DapiIsVZThere Lib "vzdapi.dll" () As Boolean
     Private Declare Function DapiGetText Lib "vzdapi.dll" (ByVal Buffer As String, ByVal length As Integer, ByVal Timeout As Integer) As String
-    Private Declare Function DapiSpeak Lib "vzdapi.dll" (ByVal txt As String, ByVal Timeout As Integer) As Boolean
-    Private Declare Function DapiESP Lib "vzdapi.dll" (ByVal Avatar As String, ByVal txt As String, ByVal Timeout As Integer) As Boolean
+    Private Declare Function DapiSpeak Lib "vzdapi.dll" (<MarshalAs(UnmanagedType.LPStr)> ByVal txt As String, ByVal Timeout As Integer) As Boolean
+    Private Declare Function DapiESP Lib "vzdapi.dll" (<MarshalAs(UnmanagedType.LPStr)> ByVal Avatar As String, <MarshalAs(UnmanagedType.LPStr)> ByVal txt As String, ByVal Timeout As Integer) As Boolean
 
     ''' <summary>
     ''' Without Auto, the strings are marshaled as ANSI, which matches the FindWindowA entry point;
     ''' passing Nothing for a name matches any value.
     ''' </summary>
-    Private Declare Function FindWindow Lib "user32" Alias "FindWindowA" (ByVal lpClassName As String, ByVal lpWindowName As String) As IntPtr
+    Private Declare Function FindWindow Lib "user32" Alias "FindWindowA" (<MarshalAs(UnmanagedType.LPStr)> ByVal lpClassName As String, ByVal lpWindowName As String) As IntPtr
     ''' <summary>
     ''' With GW_HWNDNEXT this returns the next sibling in Z-order, and IntPtr.Zero after the last
     ''' one, which ends a walk.
