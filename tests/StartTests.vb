@@ -1,0 +1,62 @@
+Imports System.IO
+
+Public Class StartTests
+    Inherits Room
+
+    <Fact>
+    Public Sub StartOpensTheMainWindowWithOnlyStartGameEnabled()
+        Play(Sub()
+                 Dim main As Form1 = Start()
+                 Assert.True(main.Visible)
+                 Assert.True(main.btnStartGame.Enabled)
+                 Dim others As Control() = {main.btnAskForRegisters, main.btnGetRegisters, main.btnNextRound, main.btnCheckSends,
+                     main.btnList3OfaKind, main.btnListLostToken, main.btnDPCaller, main.btnDPWinners, main.btnListScores, main.btnListPlayers}
+                 Assert.All(others, Sub(button) Assert.False(button.Enabled, button.Text))
+                 Assert.Empty(Shown)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WithoutTheWorldClientTheProgramWarnsAndCloses()
+        Play(Sub()
+                 File.Delete(Environment.GetEnvironmentVariable("VZDAPI_CHAT"))
+                 Dim main As Form1 = Start()
+                 Assert.Equal({"World Client is not running!"}, Shown)
+                 Assert.True(main.IsDisposed OrElse Not main.Visible)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StartGameWelcomesTheRoomAndSavesTheHost()
+        Play(Sub()
+                 My.Settings.JackpotTotal = 40
+                 Click(Start().btnStartGame)
+                 Assert.Equal({Host & ": ** Stop the Bus Hoster v1.03 by Jane Doe **",
+                               Host & ": ** Welcome to the Game of Stop the Bus **",
+                               Host & ": Your Host is " & Host,
+                               Host & ": ** Please Register Your Stop the Bus Card Now **",
+                               Host & ": Registers Close at Round 5"}, Said())
+                 Assert.Equal(Host, My.Settings.HostName)
+                 Assert.Equal(0, My.Settings.JackpotTotal)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GetRegistersSignsUpNewPlayersAndListPlayersReadsThemBack()
+        Play(Sub()
+                 Dim main As Form1 = Start()
+                 Chat("ESP from Old: Register my bus pass please!")
+                 Click(main.btnStartGame)
+                 Chat("ESP from Ann: Register my bus pass please!")
+                 Chat("ESP from Bob Lee: Register my bus pass please!")
+                 Said()
+                 Click(main.btnGetRegisters)
+                 Assert.Equal({"ESP to Bob Lee: Registration received! ³", "ESP to Ann: Registration received! ³"}, Said())
+                 Assert.Equal("Players 2", main.ListView1.Columns(0).Text)
+                 Assert.Equal(2, File.ReadAllLines("StopTheBus.rbu").Length)
+                 Click(main.btnListPlayers)
+                 Assert.Equal({Host & ": Players on the List... ", Host & ": Ann", Host & ": Bob Lee",
+                               Host & ": ** End of List **", Host & ": Number of Players is 2"}, Said())
+             End Sub)
+    End Sub
+End Class
