@@ -377,6 +377,13 @@ Partial Public Class Form1
         End If
         ' Reaching this check means the top list has already been spoken, so an empty DP list only
         ' stops the second part.
+        ListDPWinners()
+    End Sub
+
+    ''' <summary>
+    ''' Speaks the DP winners called so far, or warns when none has been called.
+    ''' </summary>
+    Private Sub ListDPWinners()
         If list.count = 0 Then
             Dim message As String = "No players have been called!"
             Dim caption As String = "Players not found!"

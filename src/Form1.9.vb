@@ -467,4 +467,53 @@ Partial Public Class Form1
         Next
         Form6.ListViewTiebreaker.Columns(0).Text = "Players " & Form6.ListViewTiebreaker.Items.Count
     End Sub
+    Private Sub ListView1_ColumnWidthChanging(sender As Object, e As System.Windows.Forms.ColumnWidthChangingEventArgs) Handles ListView1.ColumnWidthChanging
+        ' Cancelling the resize keeps the hidden columns hidden.
+        e.Cancel = True
+        e.NewWidth = ListView1.Columns(e.ColumnIndex).Width
+    End Sub
+
+    Private Sub btnListScores_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles btnListScores.MouseClick
+        TalkDelay = My.Settings.TalkDelay
+        ESPDelay = My.Settings.ESPDelay
+        If ListView1.Items.Count = 0 Then
+            MessageBox.Show("No players in the list!", "Players not found!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        DapiSpeak("Total Points... ", 5000)
+        Delay(TalkDelay)
+        For i = 0 To ListView1.Items.Count - 1
+            ' Column 2 holds each player's total points, spoken in list order.
+            DapiSpeak(ListView1.Items(i).Text & " = " & ListView1.Items(i).SubItems(2).Text, 5000)
+            Delay(TalkDelay)
+        Next
+        DapiSpeak("** End of List **", 5000)
+    End Sub
+
+    Private Sub btnDPCaller_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles btnDPCaller.MouseClick
+        TalkDelay = My.Settings.TalkDelay
+        ESPDelay = My.Settings.ESPDelay
+        If ListView1.Items.Count = 0 Then
+            MessageBox.Show("No players in the list!", "Players not found!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        Dim winner As String = ListView1.Items(rnd.Next(ListView1.Items.Count)).Text
+        DapiSpeak("The DP Winner is... ", 5000)
+        Delay(TalkDelay)
+        DapiSpeak(winner, 5000)
+        ' Each call is kept as "name|round", in the list and in the settings, for Recover.
+        list.Add(winner & "|" & eachRound)
+        Dim saved As New System.Collections.Specialized.StringCollection
+        For Each called As String In list
+            saved.Add(called)
+        Next
+        My.Settings.DPWinners = saved
+        My.Settings.Save()
+    End Sub
+
+    Private Sub btnDPWinners_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles btnDPWinners.MouseClick
+        TalkDelay = My.Settings.TalkDelay
+        ESPDelay = My.Settings.ESPDelay
+        ListDPWinners()
+    End Sub
 End Class

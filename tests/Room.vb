@@ -144,4 +144,40 @@ Public MustInherit Class Room
         Return news
     End Function
     Private Shared readLines As Integer
+    ''' <summary>Starts the program, starts a game and signs these players up.</summary>
+    Protected Shared Function Gather(ParamArray players As String()) As Form1
+        Dim main As Form1 = Start()
+        Click(main.btnStartGame)
+        For Each player As String In players
+            Chat("ESP from " & player & ": Register my bus pass please!")
+        Next
+        Click(main.btnGetRegisters)
+        Said()
+        Return main
+    End Function
+
+    ''' <summary>Deals the next round: New Round (answered Yes), or Next Round then Send Cards.</summary>
+    Protected Shared Sub Deal(ByVal main As Form1)
+        If main.btnNextRound.Text = "New Round" Then
+            Reply(DialogResult.Yes)
+        Else
+            Click(main.btnNextRound)
+        End If
+        Click(main.btnNextRound)
+    End Sub
+
+    ''' <summary>A player sends in results for the round, encrypted as the game client does.</summary>
+    Protected Shared Sub Send(ByVal player As String, ByVal score As Integer, ByVal cards As String,
+                              Optional ByVal stopped As Boolean = False, Optional ByVal lastCharacter As String = Nothing)
+        Dim results As String = score & "|x|" & cards & "|" & stopped & "|" & If(lastCharacter, My.Settings.LastCharacter) & "|"
+        Chat("ESP from " & player & ": SpinSend|" & EncryptSpin(results) & "|")
+    End Sub
+
+    ''' <summary>Closes the program as a user does (Yes to the question) and starts it again.</summary>
+    Protected Shared Function Restart() As Form1
+        Reply(DialogResult.Yes)
+        My.MyProject.Forms.Form1.Close()
+        My.MyProject.Forms.Form1 = Nothing
+        Return Start()
+    End Function
 End Class
