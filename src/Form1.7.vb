@@ -107,7 +107,7 @@ Partial Public Class Form1
                 If dicPlayerDeck.Item(player).DeckState <> "" Then
                     deal = deal.TrimEnd(",")
                     Dim cards() As String = deal.Split(",")
-                    If intRound = 1 Or CBool(ListView1.Items(k).SubItems(8).Text) Or ListView1.Items(k).SubItems(3).Text = "0" Then 'Round 1 or Reset Cards or New Player
+                    If intRound = 1 Or shuffleAll Or CBool(ListView1.Items(k).SubItems(8).Text) Or ListView1.Items(k).SubItems(3).Text = "0" Then 'Round 1, New Play, Reset Cards or New Player
                         ListView1.Items(k).SubItems(10).Text = cards(3) & "," & cards(4) & "," & cards(5)
                         ListView1.Items(k).SubItems(4).Text = deal
                     Else
