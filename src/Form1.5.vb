@@ -80,14 +80,13 @@ Partial Public Class Form1
 
                     Dim arrList As New List(Of String)
 
-                    ' FindItemWithText(String) returns the first row whose text or any subitem
-                    ' starts with the score text. Removing that row right after means a second
-                    ' player with the same score finds the next matching row instead of the same
-                    ' one again.
+                    ' FindItemWithScore returns the first row whose points column holds the
+                    ' score. Removing that row right after means a second player with the same
+                    ' score finds the next matching row instead of the same one again.
                     For i As Integer = 0 To players.Count - 1
 
                         'find row to remove later 
-                        Dim found As ListViewItem = pointsArray.FindItemWithText(players.Item(i).ToString)
+                        Dim found As ListViewItem = FindItemWithScore(pointsArray, players.Item(i))
 
                         'remove row found above
                         pointsArray.Items.RemoveAt(found.Index)
@@ -211,7 +210,7 @@ Partial Public Class Form1
                     For i As Integer = 0 To players.Count - 1
 
                         'find row to remove later 
-                        Dim found As ListViewItem = pointsArray.FindItemWithText(players.Item(i).ToString)
+                        Dim found As ListViewItem = FindItemWithScore(pointsArray, players.Item(i))
 
                         'remove row found above
                         pointsArray.Items.RemoveAt(found.Index)
@@ -322,7 +321,7 @@ Partial Public Class Form1
                     For i As Integer = 0 To players.Count - 1
 
                         'find row to remove later 
-                        Dim found As ListViewItem = pointsArray.FindItemWithText(players.Item(i).ToString)
+                        Dim found As ListViewItem = FindItemWithScore(pointsArray, players.Item(i))
 
                         'remove row found above
                         pointsArray.Items.RemoveAt(found.Index)
@@ -438,7 +437,7 @@ Partial Public Class Form1
                     For i As Integer = 0 To players.Count - 1
 
                         'find row to remove later 
-                        Dim found As ListViewItem = pointsArray.FindItemWithText(players.Item(i).ToString)
+                        Dim found As ListViewItem = FindItemWithScore(pointsArray, players.Item(i))
 
                         'remove row found above
                         pointsArray.Items.RemoveAt(found.Index)
@@ -543,7 +542,7 @@ Partial Public Class Form1
                     For i As Integer = 0 To players.Count - 1
 
                         'find row to remove later 
-                        Dim found As ListViewItem = pointsArray.FindItemWithText(players.Item(i).ToString)
+                        Dim found As ListViewItem = FindItemWithScore(pointsArray, players.Item(i))
 
                         'remove row found above
                         pointsArray.Items.RemoveAt(found.Index)
@@ -602,5 +601,13 @@ Partial Public Class Form1
 
     End Sub
 
+
+    ''' <summary>
+    ''' The first row whose points column (2) holds this score. Only that column is searched, since
+    ''' the same number can stand in another column, such as the tokens.
+    ''' </summary>
+    Private Function FindItemWithScore(ByVal rows As ListView, ByVal score As Integer) As ListViewItem
+        Return rows.Items.Cast(Of ListViewItem)().First(Function(row) CInt(row.SubItems(2).Text) = score)
+    End Function
 
 End Class

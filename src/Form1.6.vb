@@ -58,10 +58,10 @@ Partial Public Class Form1
                 Dim highscore As Integer = 0, i As Integer, placerCount As Integer = 0
                 Dim arrayListPlaces As List(Of String) = New List(Of String)
                 For i = 0 To arLst.Count - 1
-                    ' The match is exact on the item text or any subitem, searched from the start.
-                    ' Removing each found item lets the next player with the same score be found
-                    ' rather than the same one again.
-                    Dim itm As ListViewItem = lstView.FindItemWithText(arLst(i).ToString(), True, 0, False)
+                    ' The match is on the points column alone, searched from the start. Removing
+                    ' each found item lets the next player with the same score be found rather than
+                    ' the same one again.
+                    Dim itm As ListViewItem = FindItemWithScore(lstView, arLst(i))
                     lstView.Items.RemoveAt(itm.Index)
                     ' placerCount counts distinct scores, not players, so tied players share a
                     ' place. For scores 25, 25, 10, 7 the places are 1, 1, 2, 3, and a Top 2 list
@@ -137,7 +137,7 @@ Partial Public Class Form1
                 Dim highscore As Integer = 0, i As Integer, placerCount As Integer = 0
                 Dim arrayListPlaces As List(Of String) = New List(Of String)
                 For i = 0 To arLst.Count - 1
-                    Dim itm As ListViewItem = lstView.FindItemWithText(arLst(i).ToString(), True, 0, False)
+                    Dim itm As ListViewItem = FindItemWithScore(lstView, arLst(i))
                     lstView.Items.RemoveAt(itm.Index)
                     If (highscore <> CInt(arLst(i))) Then
                         highscore = CInt(arLst(i))
@@ -207,7 +207,7 @@ Partial Public Class Form1
                 Dim highscore As Integer = 0, i As Integer, placerCount As Integer = 0
                 Dim arrayListPlaces As List(Of String) = New List(Of String)
                 For i = 0 To arLst.Count - 1
-                    Dim itm As ListViewItem = lstView.FindItemWithText(arLst(i).ToString(), True, 0, False)
+                    Dim itm As ListViewItem = FindItemWithScore(lstView, arLst(i))
                     lstView.Items.RemoveAt(itm.Index)
                     If (highscore <> CInt(arLst(i))) Then
                         highscore = CInt(arLst(i))
@@ -280,7 +280,7 @@ Partial Public Class Form1
                 Dim highscore As Integer = 0, i As Integer, placerCount As Integer = 0
                 Dim arrayListPlaces As List(Of String) = New List(Of String)
                 For i = 0 To arLst.Count - 1
-                    Dim itm As ListViewItem = lstView.FindItemWithText(arLst(i).ToString(), True, 0, False)
+                    Dim itm As ListViewItem = FindItemWithScore(lstView, arLst(i))
                     lstView.Items.RemoveAt(itm.Index)
                     If (highscore <> CInt(arLst(i))) Then
                         highscore = CInt(arLst(i))
@@ -344,7 +344,7 @@ Partial Public Class Form1
                 Dim highscore As Integer = 0, i As Integer, placerCount As Integer = 0
                 Dim arrayListPlaces As List(Of String) = New List(Of String)
                 For i = 0 To arLst.Count - 1
-                    Dim itm As ListViewItem = lstView.FindItemWithText(arLst(i).ToString(), True, 0, False)
+                    Dim itm As ListViewItem = FindItemWithScore(lstView, arLst(i))
                     lstView.Items.RemoveAt(itm.Index)
                     If (highscore <> CInt(arLst(i))) Then
                         highscore = CInt(arLst(i))
