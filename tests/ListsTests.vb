@@ -1,0 +1,79 @@
+Imports System.IO
+
+Public Class ListsTests
+    Inherits Room
+
+    ''' <summary>One round played: Ann 1 point, Bob and Cat 3 points each (as many as their tokens).</summary>
+    Private Shared Function Scored() As Form1
+        Dim main As Form1 = Gather("Ann", "Bob", "Cat")
+        Deal(main)
+        Send("Ann", 1, "x,SK,HK,DK")
+        Send("Bob", 3, "x,S3,H6,DT")
+        Send("Cat", 3, "x,C3,C6,CT")
+        Click(main.btnCheckSends)
+        Said()
+        Return main
+    End Function
+
+    <Fact>
+    Public Sub TopWinnersGoByPointsAndTiesGoToTheTiebreaker()
+        Play(Sub()
+                 Dim main As Form1 = Scored()
+                 Dim top As String() = {Host & ": The Top 3 Winners are... ", Host & ": Bob = 3  tie", Host & ": Cat = 3  tie", Host & ": Ann = 1"}
+                 Click(main.ListTopWinnersToolStripMenuItem)
+                 Assert.Equal(top.Concat({Host & ": * End of List *"}), Said())
+                 Assert.Equal({"Bob", "Cat"}, My.MyProject.Forms.Form6.ListViewTiebreaker.Items.Cast(Of ListViewItem).Select(Function(row) row.Text))
+                 Assert.Equal("Players 2", My.MyProject.Forms.Form6.ListViewTiebreaker.Columns(0).Text)
+
+                 Click(main.ListTopAndDPWinnersToolStripMenuItem)
+                 Assert.Equal(top.Concat({Host & ": ** End of List **"}), Said())
+                 Assert.Equal("No players have been called!", Shown.Last())
+                 Click(main.btnDPCaller)
+                 Dim called As String = Said().Last()
+                 Click(main.ListTopAndDPWinnersToolStripMenuItem)
+                 Assert.Equal(top.Concat({Host & ": ** End of List **", Host & ": The DP Winners are... ", called, Host & ": ** End of List **"}), Said())
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TotalThreeOfAKindAndMonthlyScores()
+        Play(Sub()
+                 Dim main As Form1 = Scored()
+                 Click(main.btnList3OfaKind)
+                 Said()
+                 Click(main.ListTotal3OfAKindToolStripMenuItem)
+                 Assert.Equal({Host & ": Total 3-of-a-Kind... ", Host & ": Ann = 1", Host & ": Bob = 0", Host & ": Cat = 0", Host & ": End of List"}, Said())
+
+                 Reply(DialogResult.Yes)
+                 Click(main.AddMonthlyScoresToolStripMenuItem)
+                 Reply(DialogResult.Yes)
+                 Click(main.AddMonthlyScoresToolStripMenuItem)
+                 Assert.Equal({Host & ": Current scores have been added to the Monthly scores.",
+                               Host & ": Current scores have been added to the Monthly scores."}, Said())
+                 Assert.Equal({"Ann|2|", "Bob|6|", "Cat|6|"}, File.ReadAllLines("Monthly.txt"))
+                 Click(main.ListMonthlyScoresToolStripMenuItem)
+                 Assert.Equal({Host & ": Monthly scores are... ", Host & ": Bob = 6  tie", Host & ": Cat = 6  tie", Host & ": Ann = 2",
+                               Host & ": ** End of List **", Host & ": Number of Monthly Players is 3"}, Said())
+
+                 Reply(DialogResult.Yes)
+                 Click(main.DeleteMonthlyScoresToolStripMenuItem)
+                 Assert.Equal({Host & ": Monthly scores have been deleted."}, Said())
+                 Assert.False(File.Exists("Monthly.txt"))
+                 Click(main.ListMonthlyScoresToolStripMenuItem)
+                 Assert.Equal("Monthly file does not exist or scores have been deleted.", Shown.Last())
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ScoreListsWarnWhenNoPlayerIsListed()
+        Play(Sub()
+                 Dim main As Form1 = Gather()
+                 Click(main.ListTopWinnersToolStripMenuItem)
+                 Click(main.ListTopAndDPWinnersToolStripMenuItem)
+                 Click(main.ListTokensToolStripMenuItem)
+                 Click(main.ListRoundPointsToolStripMenuItem)
+                 Assert.Equal(Enumerable.Repeat("No players in the list!", 4), Shown)
+                 Assert.Empty(Said())
+             End Sub)
+    End Sub
+End Class
