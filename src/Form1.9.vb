@@ -191,7 +191,7 @@ Partial Public Class Form1
 
             If result = Windows.Forms.DialogResult.Yes Then
                 With lvi
-                    DapiESP(.Text, "Spin|" & Me.ListView1.SelectedItems(0).SubItems(6).Text, 5000)
+                    DapiESP(.Text, "Spin|" & .SubItems(6).Text, 5000)
                     Delay(ESPDelay)
                     DapiESP(.Text, "** Get Your Cards for Round " & eachRound & " and Send in Your Results **", 5000)
                     Delay(ESPDelay)
@@ -256,7 +256,7 @@ Partial Public Class Form1
 
                 For Each lvi As ListViewItem In Me.ListView1.SelectedItems
                     With lvi
-                        DapiESP(.Text, "Spin|" & Me.ListView1.SelectedItems(0).SubItems(6).Text, 5000)
+                        DapiESP(.Text, "Spin|" & .SubItems(6).Text, 5000)
                         Delay(ESPDelay)
                     End With
                 Next
