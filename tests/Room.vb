@@ -126,7 +126,7 @@ Public MustInherit Class Room
         item.PerformClick()
     End Sub
 
-    Protected Shared Sub Raise(ByVal control As Control, ByVal onEvent As String, ByVal args As EventArgs)
+    Protected Shared Sub Raise(ByVal control As Object, ByVal onEvent As String, ByVal args As EventArgs)
         Dim method As MethodInfo = control.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {args.GetType()}, Nothing)
         method.Invoke(control, New Object() {args})
     End Sub

@@ -27,6 +27,9 @@ Public Class RoundTests
                  Assert.Equal(5, Dealt(lines, "Bob")(0).Split(","c).Length - 1)
                  Assert.Contains(Host & ": ** Get Your Cards for Round 1 and Send in Your Results **", lines)
                  Assert.Equal(2, File.ReadAllLines("StopTheBus.rbu").Length)
+                 ' While spins went out, TimerCancelESPMail looked for "ESP Mail" windows; the stand-in world has none.
+                 Assert.False(main.TimerCancelESPMail.Enabled)
+                 Raise(main.TimerCancelESPMail, "OnTick", EventArgs.Empty)
 
                  Dim firstCharacter As String = spin(5)
                  Dim kept As String = cards(1) & "," & cards(2) & "," & cards(3)
