@@ -162,7 +162,7 @@ Partial Class Form5
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.Name = "Form5"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "Jackpot"
         Me.TopMost = True
         CType(Me.NumericUpDownAmountDonated, System.ComponentModel.ISupportInitialize).EndInit()

@@ -154,7 +154,7 @@ Partial Class Form6
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.Name = "Form6"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "Tiebreaker"
         Me.TopMost = True
         Me.ContextMenuStrip1.ResumeLayout(False)
