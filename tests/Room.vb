@@ -17,6 +17,7 @@ Public MustInherit Class Room
     Private Shared ReadOnly answers As New Queue(Of Object)
     Private Shared ReadOnly seen As New HashSet(Of Form)
     Private Shared hand As Windows.Forms.Timer
+    Private Shared dialogFailure As ExceptionDispatchInfo
     ''' <summary>The text of each message box the program showed, in order.</summary>
     Protected Shared ReadOnly Shown As New List(Of String)
 
@@ -43,6 +44,7 @@ Public MustInherit Class Room
                      Try
                          Reset()
                          steps()
+                         If dialogFailure IsNot Nothing Then dialogFailure.Throw()
                      Catch ex As Exception
                          failure = ExceptionDispatchInfo.Capture(ex)
                      Finally
@@ -64,6 +66,7 @@ Public MustInherit Class Room
         File.Delete("StopTheBus.rbu")
         File.Delete("Monthly.txt")
         answers.Clear()
+        dialogFailure = Nothing
         Shown.Clear()
         readLines = 0
         My.Settings.Reset()
@@ -102,10 +105,16 @@ Public MustInherit Class Room
     Private Shared Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
         For Each dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not dialog.Modal OrElse Not dialog.Visible OrElse Not seen.Add(dialog) Then Continue For
+            AddHandler dialog.FormClosed, Sub() seen.Remove(dialog)
             Dim reply As Object = If(answers.Count > 0, answers.Dequeue(), Nothing)
             Dim text As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             If text Is Nothing Then
-                CType(reply, Action(Of Form))(dialog)
+                Try
+                    CType(reply, Action(Of Form))(dialog)
+                Catch ex As Exception
+                    dialogFailure = ExceptionDispatchInfo.Capture(ex)
+                    dialog.Close()
+                End Try
             Else
                 Shown.Add(CStr(text.GetValue(dialog)))
                 ' Unless a reply is queued, the first button (OK, or Yes) is clicked.

@@ -59,4 +59,25 @@ Public Class StartTests
                                Host & ": ** End of List **", Host & ": Number of Players is 2"}, Said())
              End Sub)
     End Sub
+    <Fact>
+    Public Sub AskForRegistersCallsAgainUntilRoundFive()
+        Play(Sub()
+                 Dim main As Form1 = Start()
+                 Click(main.btnStartGame)
+                 Said()
+                 Click(main.btnAskForRegisters)
+                 Assert.Equal({Host & ": ** Welcome to the Game of Stop the Bus **", Host & ": Your Host is " & Host,
+                               Host & ": ** Please Register Your Stop the Bus Card Now **", Host & ": Registers Close at Round 5"}, Said())
+
+                 ' A game saved at round 5, as Send Cards saves it.
+                 File.WriteAllLines("StopTheBus.rbu", {EncryptSpin("Ann|3|12|5|x,S2,H5,D9|0|spin|True|False|Q|S2,H5,D9|4|" & New DeckOfCards().DeckCards & "|0|")})
+                 main = Restart()
+                 Click(main.RecoverToolStripMenuItem)
+                 Said()
+                 Click(main.btnAskForRegisters)
+                 Assert.Equal({Host & ": ** Welcome to the Game of Stop the Bus **", Host & ": Registers are Closed"}, Said())
+                 Assert.False(main.btnGetRegisters.Enabled)
+             End Sub)
+    End Sub
+
 End Class
