@@ -3,18 +3,6 @@ Imports System.IO
 Public Class ListsTests
     Inherits Room
 
-    ''' <summary>One round played: Ann 1 point, Bob and Cat 3 points each (as many as their tokens).</summary>
-    Private Shared Function Scored() As Form1
-        Dim main As Form1 = Gather("Ann", "Bob", "Cat")
-        Deal(main)
-        Send("Ann", 1, "x,SK,HK,DK")
-        Send("Bob", 3, "x,S3,H6,DT")
-        Send("Cat", 3, "x,C3,C6,CT")
-        Click(main.btnCheckSends)
-        Said()
-        Return main
-    End Function
-
     <Fact>
     Public Sub TopWinnersGoByPointsAndTiesGoToTheTiebreaker()
         Play(Sub()
@@ -36,11 +24,12 @@ Public Class ListsTests
     End Sub
 
     <Fact>
-    Public Sub TotalThreeOfAKindAndMonthlyScores()
+    Public Sub ThreeOfAKindListsAndMonthlyScores()
         Play(Sub()
                  Dim main As Form1 = Scored()
                  Click(main.btnList3OfaKind)
-                 Said()
+                 Assert.Equal({Host & ": 3-of-a-Kind for Round 1... ", Host & ": Ann - King of Spades, King of Hearts, King of Diamonds",
+                               Host & ": End of List"}, Said())
                  Click(main.ListTotal3OfAKindToolStripMenuItem)
                  Assert.Equal({Host & ": Total 3-of-a-Kind... ", Host & ": Ann = 1", Host & ": Bob = 0", Host & ": Cat = 0", Host & ": End of List"}, Said())
 

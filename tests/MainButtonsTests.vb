@@ -4,14 +4,9 @@ Public Class MainButtonsTests
     <Fact>
     Public Sub ListScoresSpeaksEachPlayersTotal()
         Play(Sub()
-                 Dim main As Form1 = Gather("Ann", "Bob")
-                 Deal(main)
-                 Send("Ann", 12, "x,S2,H5,D9")
-                 Send("Bob", 7, "x,S3,H6,DT")
-                 Click(main.btnCheckSends)
-                 Said()
+                 Dim main As Form1 = Scored()
                  Click(main.btnListScores)
-                 Assert.Equal({Host & ": Total Points... ", Host & ": Ann = 12", Host & ": Bob = 7", Host & ": ** End of List **"}, Said())
+                 Assert.Equal({Host & ": Total Points... ", Host & ": Ann = 1", Host & ": Bob = 3", Host & ": Cat = 3", Host & ": ** End of List **"}, Said())
              End Sub)
     End Sub
 

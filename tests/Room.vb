@@ -165,6 +165,18 @@ Public MustInherit Class Room
         Return main
     End Function
 
+    ''' <summary>One round played: Ann 1 point, Bob and Cat 3 points each (as many as their tokens).</summary>
+    Protected Shared Function Scored() As Form1
+        Dim main As Form1 = Gather("Ann", "Bob", "Cat")
+        Deal(main)
+        Send("Ann", 1, "x,SK,HK,DK")
+        Send("Bob", 3, "x,S3,H6,DT")
+        Send("Cat", 3, "x,C3,C6,CT")
+        Click(main.btnCheckSends)
+        Said()
+        Return main
+    End Function
+
     ''' <summary>Deals the next round: New Round (answered Yes), or Next Round then Send Cards.</summary>
     Protected Shared Sub Deal(ByVal main As Form1)
         If main.btnNextRound.Text = "New Round" Then

@@ -104,23 +104,6 @@ Public Class RoundTests
     End Sub
 
     <Fact>
-    Public Sub ListThreeOfAKindSpeaksAndCountsTheHand()
-        Play(Sub()
-                 Dim main As Form1 = Gather("Ann", "Bob")
-                 Deal(main)
-                 Send("Ann", 30, "x,SK,HK,DK")
-                 Send("Bob", 4, "x,S3,H6,DT")
-                 Click(main.btnCheckSends)
-                 Said()
-                 Click(main.btnList3OfaKind)
-                 Assert.Equal({Host & ": 3-of-a-Kind for Round 1... ", Host & ": Ann - King of Spades, King of Hearts, King of Diamonds",
-                               Host & ": End of List"}, Said())
-                 Assert.Equal("1", main.ListView1.Items(0).SubItems(12).Text)
-                 Assert.Equal("0", main.ListView1.Items(1).SubItems(12).Text)
-             End Sub)
-    End Sub
-
-    <Fact>
     Public Sub TheLowestLoseTokensUntilTheyAreOffTheBus()
         Play(Sub()
                  Dim main As Form1 = Gather("Ann", "Bob")
