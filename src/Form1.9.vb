@@ -403,7 +403,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub AutoDeletePlayer()
-        For Each lvi As ListViewItem In Me.ListView1.Items
+        ' A copy of the rows is walked, so that removing a player does not skip the next one.
+        For Each lvi As ListViewItem In Me.ListView1.Items.Cast(Of ListViewItem).ToList()
             If lvi.SubItems(1).Text = "0" Then
                 ' The removed item's Text can still be read below for the announcement.
                 lvi.Remove()
