@@ -106,7 +106,7 @@ Public Class RoundTests
     <Fact>
     Public Sub TheLowestLoseTokensUntilTheyAreOffTheBus()
         Play(Sub()
-                 Dim main As Form1 = Gather("Ann", "Bob")
+                 Dim main As Form1 = Gather("Ann", "Bob", "Cat")
                  Dim told As String() = {}
                  For round As Integer = 1 To 3
                      Deal(main)
@@ -119,18 +119,22 @@ Public Class RoundTests
                      End If
                      Send("Ann", 20, "x,S2,H5,D9")
                      Send("Bob", 5, "x,S3,H6,DT", stopped:=True)
+                     Send("Cat", 5, "x,C3,C6,CT")
                      Click(main.btnCheckSends)
                      Click(main.btnList3OfaKind)
                      Said()
                      Click(main.btnListLostToken)
                      told = Said()
                      Assert.Equal({Host & ": Stop the Bus for Round " & round & "... ", Host & ": Ann - 20",
-                                   Host & ": Bob - 5 - Stopped the Bus - Lost a Token", Host & ": End of List"}, told.Take(4))
-                     Assert.Equal(CStr(3 - round), main.ListView1.Items(1).SubItems(1).Text)
+                                   Host & ": Bob - 5 - Stopped the Bus - Lost a Token",
+                                   Host & ": Cat - 5 - Lost a Token", Host & ": End of List"}, told.Take(5))
+                     Assert.Equal({"3", CStr(3 - round), CStr(3 - round)}, main.ListView1.Items.Cast(Of ListViewItem).Select(Function(row) row.SubItems(1).Text))
                  Next
                  Assert.Contains(Host & ": The Following Players Lost All Tokens and Off the Bus... ", told)
                  Deal(main)
-                 Assert.Contains(Host & ": x Bob is Off the Bus and deleted from game x", Said())
+                 Dim deleted As String() = Said()
+                 Assert.Contains(Host & ": x Bob is Off the Bus and deleted from game x", deleted)
+                 Assert.Contains(Host & ": x Cat is Off the Bus and deleted from game x", deleted)
                  Assert.Equal({"Ann"}, main.ListView1.Items.Cast(Of ListViewItem).Select(Function(row) row.Text))
              End Sub)
     End Sub
