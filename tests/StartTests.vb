@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Threading
 
 Public Class StartTests
     Inherits Room
@@ -80,4 +81,35 @@ Public Class StartTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ASavedSettingIsReadBackFromDisk()
+        Play(Sub()
+                 ' The program's own exe, started in a domain of its own, loads and saves its settings
+                 ' through its own .config, as a new start does.
+                 Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "StoptheBusHoster.exe")
+                 Dim domain As AppDomain = AppDomain.CreateDomain("start", Nothing, New AppDomainSetup With {.ApplicationBase = AppDomain.CurrentDomain.BaseDirectory, .ConfigurationFile = exe & ".config"})
+                 Dim program As New Thread(Sub() domain.ExecuteAssembly(exe))
+                 program.SetApartmentState(ApartmentState.STA)
+                 program.Start()
+                 domain.DoCallBack(AddressOf TurnOffAlwaysOnTopAndReload)
+                 program.Join()
+                 Assert.Equal("No", domain.GetData("AlwaysOnTop"))
+             End Sub)
+    End Sub
+
+    ''' <summary>In the started program: View > Always on Top (saved at once) until it is off, then what the disk holds.</summary>
+    Private Shared Sub TurnOffAlwaysOnTopAndReload()
+        Do Until Application.OpenForms.Count > 0
+            Thread.Sleep(100)
+        Loop
+        Dim main As Form1 = CType(Application.OpenForms(0), Form1)
+        main.Invoke(Sub()
+                        Do
+                            main.AlwaysOnTopToolStripMenuItem.PerformClick()
+                        Loop Until My.Settings.AlwaysOnTop = "No"
+                        My.Settings.Reload()
+                        AppDomain.CurrentDomain.SetData("AlwaysOnTop", My.Settings.AlwaysOnTop)
+                        main.Dispose()
+                    End Sub)
+    End Sub
 End Class
