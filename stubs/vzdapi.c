@@ -2,7 +2,8 @@
  * Stand-in for the world client's vzdapi.dll, built to libvzdapi.so; not the real client.
  * The room's chat is a plain text file named by VZDAPI_CHAT; the host's avatar name is
  * VZDAPI_AVATAR. What the host says is appended to it, and everyone else in the room is a line
- * that a person appends by hand.
+ * that a person appends by hand. Each ESP also opens an "ESP Mail" window: a line
+ * "ESP Mail to <name>" in the chat file's path plus ".mail" while it is open (user32.c closes it).
  */
 #include <stdio.h>
 #include <stdlib.h>
@@ -25,7 +26,18 @@ int DapiStart(const char *appName) { (void)appName; return 1; }
 int DapiStop(void) { return 0; }
 int DapiIsVZThere(void) { return access(chat(), F_OK) == 0; }
 int DapiSpeak(const char *txt, int timeout) { (void)timeout; return append("", avatar(), txt); }
-int DapiESP(const char *name, const char *txt, int timeout) { (void)timeout; return append("ESP to ", name, txt); }
+int DapiESP(const char *name, const char *txt, int timeout)
+{
+    char path[4096];
+    FILE *mail;
+    (void)timeout;
+    snprintf(path, sizeof path, "%s.mail", chat());
+    if ((mail = fopen(path, "a"))) {
+        fprintf(mail, "ESP Mail to %s\n", name);
+        fclose(mail);
+    }
+    return append("ESP to ", name, txt);
+}
 
 /* The newest length-1 bytes of the chat at most, in memory from malloc: the caller frees it. */
 char *DapiGetText(const char *buffer, int length, int timeout)

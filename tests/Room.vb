@@ -14,6 +14,8 @@ Public MustInherit Class Room
     Protected Const Host As String = "Jane"
     Private Shared ReadOnly work As New BlockingCollection(Of Action)
     Private Shared ReadOnly chatFile As String = Path.Combine(Path.GetTempPath(), "stopthebus-chat.txt")
+    ''' <summary>The stand-in world's open "ESP Mail" windows, a line each.</summary>
+    Protected Shared ReadOnly MailFile As String = chatFile & ".mail"
     Private Shared ReadOnly answers As New Queue(Of Object)
     Private Shared ReadOnly seen As New HashSet(Of Form)
     Private Shared hand As Windows.Forms.Timer
@@ -63,6 +65,7 @@ Public MustInherit Class Room
             hand.Start()
         End If
         File.WriteAllText(chatFile, "")
+        File.Delete(MailFile)
         File.Delete("StopTheBus.rbu")
         File.Delete("Monthly.txt")
         answers.Clear()

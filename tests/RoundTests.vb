@@ -27,9 +27,6 @@ Public Class RoundTests
                  Assert.Equal(5, Dealt(lines, "Bob")(0).Split(","c).Length - 1)
                  Assert.Contains(Host & ": ** Get Your Cards for Round 1 and Send in Your Results **", lines)
                  Assert.Equal(2, File.ReadAllLines("StopTheBus.rbu").Length)
-                 ' While spins went out, TimerCancelESPMail looked for "ESP Mail" windows; the stand-in world has none.
-                 Assert.False(main.TimerCancelESPMail.Enabled)
-                 Raise(main.TimerCancelESPMail, "OnTick", EventArgs.Empty)
 
                  Dim firstCharacter As String = spin(5)
                  Dim kept As String = cards(1) & "," & cards(2) & "," & cards(3)
@@ -51,6 +48,27 @@ Public Class RoundTests
                  Assert.Matches("^x,[SHDC][A2-9TJQK]," & kept & "$", spin(0))
              End Sub)
     End Sub
+    <Fact>
+    Public Sub SendCardsClosesTheESPMailWindowsThatTheWorldOpens()
+        Play(Sub()
+                 ' The default ESP delay gives the closer (every PooferSpin ms) time to keep up.
+                 My.Settings.ESPDelay = 0.3
+                 Dim main As Form1 = Gather("Ann", "Bob")
+                 Deal(main)
+                 ' With no spins going out, no timer closes the reminders' windows.
+                 Click(main.ESPToSendInResultsToolStripMenuItem)
+                 Assert.Equal({"ESP Mail to Ann", "ESP Mail to Bob"}, File.ReadAllLines(MailFile))
+                 Send("Ann", 1, "x,SK,HK,DK")
+                 Send("Bob", 3, "x,S3,H6,DT")
+                 Click(main.btnCheckSends)
+                 Click(main.btnList3OfaKind)
+                 Click(main.btnListLostToken)
+                 Deal(main)
+                 Assert.Empty(File.ReadAllLines(MailFile))
+                 Assert.False(main.TimerCancelESPMail.Enabled)
+             End Sub)
+    End Sub
+
     <Fact>
     Public Sub CheckSendsAddsTheResultsOfThisRoundOnly()
         Play(Sub()
