@@ -15,9 +15,8 @@
 #define GW_CHILD 5
 
 static const char cancel[] = "Cancel";
-/* The window found last is 2n and its Cancel button 2n + 1; handles found before it are gone. */
+/* The window found last is 2n and its Cancel button 2n + 1; older handles and closed ones are gone. */
 static intptr_t found;
-static int closed;
 static char foundLine[1024];
 
 static void mailPath(char *path, size_t size)
@@ -38,13 +37,12 @@ void *FindWindowA(const char *className, const char *windowName)
     fclose(f);
     if (!got) return 0;
     found += 2;
-    closed = 0;
     return (void *)found;
 }
 
 void *GetWindow(void *window, unsigned int command)
 {
-    if (command == GW_CHILD && !closed && (intptr_t)window == found) return (void *)(found + 1);
+    if (command == GW_CHILD && (intptr_t)window == found) return (void *)(found + 1);
     return 0;
 }
 
@@ -64,13 +62,13 @@ static void closeFound(void)
     fclose(in);
     fclose(out);
     rename(temp, path);
-    closed = 1;
+    found += 2;
 }
 
 intptr_t SendMessage(void *window, int message, int wParam, void *lParam)
 {
     size_t length = strlen(cancel);
-    if (closed || (intptr_t)window != found + 1) return 0;
+    if ((intptr_t)window != found + 1) return 0;
     if (message == WM_GETTEXTLENGTH) return length;
     if (message == WM_GETTEXT && wParam > 0) {
         if (length > (size_t)wParam - 1) length = wParam - 1;

@@ -53,14 +53,11 @@ Public Class RoundTests
         Play(Sub()
                  ' The default ESP delay gives the closer (every PooferSpin ms) time to keep up.
                  My.Settings.ESPDelay = 0.3
-                 Dim main As Form1 = Gather("Ann", "Bob")
-                 Deal(main)
-                 ' With no spins going out, no timer closes the reminders' windows.
-                 Click(main.ESPToSendInResultsToolStripMenuItem)
-                 Assert.Equal({"ESP Mail to Ann", "ESP Mail to Bob"}, File.ReadAllLines(MailFile))
-                 Send("Ann", 1, "x,SK,HK,DK")
-                 Send("Bob", 3, "x,S3,H6,DT")
-                 Click(main.btnCheckSends)
+                 Dim main As Form1 = Scored()
+                 ' With no spins going out, no timer closes the reminder's window.
+                 main.ListView1.Items(0).Selected = True
+                 Click(main.ESPPlayerToSendInResultsToolStripMenuItem)
+                 Assert.Equal({"ESP Mail to Ann"}, File.ReadAllLines(MailFile))
                  Click(main.btnList3OfaKind)
                  Click(main.btnListLostToken)
                  Deal(main)
