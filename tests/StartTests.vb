@@ -110,6 +110,8 @@ Public Class StartTests
                         My.Settings.Reload()
                         AppDomain.CurrentDomain.SetData("AlwaysOnTop", My.Settings.AlwaysOnTop)
                         main.Dispose()
+                        ' Under Mono the disposed main window does not always end the program's loop.
+                        Application.ExitThread()
                     End Sub)
     End Sub
 End Class
