@@ -425,8 +425,7 @@ Partial Public Class Form1
                             dealDeck.ShuffleCards()
                             dealDeck.ShuffleCards()
                             If dicPlayerDeck.ContainsKey(checkPlayer) Then
-                                Dim playerDeck As DeckOfCards = dicPlayerDeck.Item(checkPlayer)
-                                playerDeck = dealDeck
+                                dicPlayerDeck.Item(checkPlayer) = dealDeck
                             Else
                                 dicPlayerDeck.Add(checkPlayer, dealDeck)
                             End If

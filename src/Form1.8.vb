@@ -128,8 +128,7 @@ Partial Public Class Form1
                         cardDeck.ShuffleCards()
 
                         If Me.dicPlayerDeck.ContainsKey(player) Then
-                            Dim cardDeck2 As DeckOfCards = Me.dicPlayerDeck(player)
-                            cardDeck2 = cardDeck
+                            Me.dicPlayerDeck(player) = cardDeck
                         Else
                             Me.dicPlayerDeck.Add(player, cardDeck)
 
@@ -235,8 +234,7 @@ Partial Public Class Form1
                         cardDeck.ShuffleCards()
 
                         If Me.dicPlayerDeck.ContainsKey(player) Then
-                            Dim cardDeck2 As DeckOfCards = Me.dicPlayerDeck(player)
-                            cardDeck2 = cardDeck
+                            Me.dicPlayerDeck(player) = cardDeck
                         Else
                             Me.dicPlayerDeck.Add(player, cardDeck)
 
@@ -517,7 +515,7 @@ Partial Public Class Form1
                             Delay(TalkDelay)
 
                             Dim findItem As ListViewItem
-                            findItem = ListView1.FindItemWithText(strArray(0), False, 0)
+                            findItem = ListView1.Items.Cast(Of ListViewItem)().FirstOrDefault(Function(row) row.Text = strArray(0))
                             If findItem IsNot Nothing Then
                                 ' Column 1 is decremented only while btnNextRound is disabled.
                                 ' Otherwise it is left unchanged.
@@ -724,7 +722,7 @@ Partial Public Class Form1
             stringReader = ""
             stringReader = fileReader.ReadLine()
 
-            While stringReader <> Nothing
+            While stringReader IsNot Nothing
 
                 If stringReader <> "" Then
                     Dim result As String()

@@ -113,7 +113,8 @@ Partial Public Class Form1
                         countTie = 0
                         tempList = New List(Of String)
                         For i = 0 To scoreList.Count - 1
-                            Dim newItem As ListViewItem = listViewTemp.FindItemWithText(scoreList(i).ToString)
+                            ' Only the score column (1) is matched, since a name can start with the same digits.
+                            Dim newItem As ListViewItem = listViewTemp.Items.Cast(Of ListViewItem)().First(Function(row) CInt(row.SubItems(1).Text) = scoreList(i))
                             ' The matched row is removed so that a second player with the same
                             ' score is found next, rather than the same row again.
                             listViewTemp.Items.RemoveAt(newItem.Index)

@@ -23,12 +23,12 @@ Public Class Form5
                 line = line.Trim("."c)
                 ' Word positions assume the line starts with the marker: in "<system>: You've
                 ' received 25 tokens from Ann Lee." index 3 is "25" and index 6 is "Ann". A line
-                ' with fewer than seven words throws on lineText(6).
+                ' with fewer than seven words, or no number there, is no transfer and is passed over.
                 Dim lineText As String() = line.Split(New String() {" "}, StringSplitOptions.None)
+                If lineText.Length < 7 OrElse Not IsNumeric(lineText(3)) Then Continue For
 
                 Dim PaneeTokensAmount As String = lineText(3)
-                ' CInt throws on non-numeric text, and the control throws for values outside
-                ' -1000000 to 1000000.
+                ' The control throws for values outside -1000000 to 1000000.
                 NumericUpDownAmountDonated.Value = CInt(PaneeTokensAmount)
                 Dim AviFirst As String = lineText(6)
                 ' Seven to ten words give a name of one to four words, with at most one of these

@@ -221,14 +221,14 @@ Public Class Form6
                 If Form1.RichTextBox1.Lines(lineSearched).Contains("Starting Tiebreaker") Then
                     Exit For
                 End If
-                If Form1.RichTextBox1.Lines(lineSearched).Contains("ESP from") Then
+                If Form1.RichTextBox1.Lines(lineSearched).StartsWith("ESP from ") Then
                     ' The name comes before the first colon and the guess after it.
                     Dim split1 As String() = Form1.RichTextBox1.Lines(lineSearched).Split(":")
                     If IsNumeric(split1(1).Trim) Then
                         Dim _num As Integer = CInt(split1(1).Trim)
                         ' Nine is the length of "ESP from " including its space.
                         Dim name As String = (split1(0).Substring(9))
-                        Dim tieLI As ListViewItem = ListViewTiebreaker.FindItemWithText(name)
+                        Dim tieLI As ListViewItem = ListViewTiebreaker.Items.Cast(Of ListViewItem)().FirstOrDefault(Function(row) row.Text = name)
                         ' Only players already in the list with a guess from 1 to 100 are
                         ' recorded.
                         If tieLI IsNot Nothing AndAlso (_num >= 1 And _num <= 100) Then

@@ -77,6 +77,7 @@ Public Class DialogTests
                  Dim jackpot As Form5 = My.MyProject.Forms.Form5
                  Chat("<system>: You've received 25 tokens from Ann.")
                  Chat("<system>: You've received 10 tokens from Bob Lee.")
+                 Chat("<system>: You've received a message from Cat.")
                  Said()
                  Click(jackpot.btnGetTokens)
                  Assert.Equal("Bob Lee", jackpot.TextBoxAvieName.Text)
@@ -127,6 +128,7 @@ Public Class DialogTests
                  Assert.Equal({"ESP from Ann: 55", Host & ": * Starting Tiebreaker *",
                                Host & ": The Following Players Please ESP " & Host & " a Number from 1 to 100... ",
                                Host & ": Ann", Host & ": Bob", Host & ": * End of List *"}, Said())
+                 Chat("ESP from Bo: 9")
                  Chat("ESP from Ann: 42")
                  Chat("ESP from Bob: 150")
                  Chat("ESP from Bob: 7")

@@ -33,16 +33,18 @@ Public Class ListsTests
                  Click(main.ListTotal3OfAKindToolStripMenuItem)
                  Assert.Equal({Host & ": Total 3-of-a-Kind... ", Host & ": Ann = 1", Host & ": Bob = 0", Host & ": Cat = 0", Host & ": End of List"}, Said())
 
+                 ' Last month's file, with a blank line; 6Dee's name starts with another player's score.
+                 File.WriteAllLines("Monthly.txt", {"6Dee|1|", "", "Eve|4|"})
                  Reply(DialogResult.Yes)
                  Click(main.AddMonthlyScoresToolStripMenuItem)
                  Reply(DialogResult.Yes)
                  Click(main.AddMonthlyScoresToolStripMenuItem)
                  Assert.Equal({Host & ": Current scores have been added to the Monthly scores.",
                                Host & ": Current scores have been added to the Monthly scores."}, Said())
-                 Assert.Equal({"Ann|2|", "Bob|6|", "Cat|6|"}, File.ReadAllLines("Monthly.txt"))
+                 Assert.Equal({"6Dee|1|", "Eve|4|", "Ann|2|", "Bob|6|", "Cat|6|"}, File.ReadAllLines("Monthly.txt"))
                  Click(main.ListMonthlyScoresToolStripMenuItem)
-                 Assert.Equal({Host & ": Monthly scores are... ", Host & ": Bob = 6  tie", Host & ": Cat = 6  tie", Host & ": Ann = 2",
-                               Host & ": ** End of List **", Host & ": Number of Monthly Players is 3"}, Said())
+                 Assert.Equal({Host & ": Monthly scores are... ", Host & ": Bob = 6  tie", Host & ": Cat = 6  tie", Host & ": Eve = 4", Host & ": Ann = 2",
+                               Host & ": 6Dee = 1", Host & ": ** End of List **", Host & ": Number of Monthly Players is 5"}, Said())
 
                  Reply(DialogResult.Yes)
                  Click(main.DeleteMonthlyScoresToolStripMenuItem)

@@ -9,6 +9,11 @@ Public Class RoundTests
         Return DecryptSpin(spin.Substring(spin.IndexOf("Spin|") + 5)).Split("|"c)
     End Function
 
+    ''' <summary>How many cards are left in the deck that StopTheBus.rbu holds for this row.</summary>
+    Private Shared Function SavedDeckSize(ByVal row As Integer) As Integer
+        Return DecryptSpin(File.ReadAllLines("StopTheBus.rbu")(row)).Split("|"c)(12).Split(","c).Length
+    End Function
+
     <Fact>
     Public Sub NewRoundDealsFiveCardsThenNextRoundDealsOn()
         Play(Sub()
@@ -100,19 +105,28 @@ Public Class RoundTests
                  My.Settings.AutoCount = 20
                  Dim main As Form1 = Gather("Ann", "Bob")
                  Deal(main)
-                 Send("Ann", 9, "x,S2,H5,D9")
+                 Send("Ann", 9, "x,S2,H5,D9", stopped:=True)
                  Said()
                  Dim heard As New List(Of String)
                  Dim deadline As Date = Now.AddSeconds(40)
+                 Dim bobSent As Boolean = False
                  Do Until heard.Contains(Host & ": Round is Finished and Adding Scores") OrElse Now > deadline
                      Delay(0.2)
                      heard.AddRange(Said())
+                     If Not bobSent AndAlso heard.Contains(Host & ": * Please Send in Your Results Now *") Then
+                         ' Bob sends after the check at 15, before time is up.
+                         Send("Bob", 4, "x,S3,H6,DT", stopped:=True)
+                         Said()
+                         bobSent = True
+                     End If
                  Loop
                  Assert.Equal({Host & ": ** Checking Everyone has Sent in their Results **", Host & ": Bob",
                                Host & ": * Please Send in Your Results Now *",
                                Host & ": * Auto Countdown 5... *", Host & ": * 4 *", Host & ": * 3 *", Host & ": * 2 *", Host & ": * 1 *",
                                Host & ": * Times Up! *", Host & ": Round is Finished and Adding Scores"}, heard)
-                 Assert.Equal("9", main.ListView1.Items(0).SubItems(2).Text)
+                 Assert.Equal({"9", "4"}, {main.ListView1.Items(0).SubItems(2).Text, main.ListView1.Items(1).SubItems(2).Text})
+                 ' Both stopped the bus, so each has a new deck.
+                 Assert.Equal({52, 52}, {SavedDeckSize(0), SavedDeckSize(1)})
                  Assert.Equal("0", main.lblTime.Text)
                  Assert.True(main.btnList3OfaKind.Enabled)
              End Sub)
@@ -146,6 +160,8 @@ Public Class RoundTests
                      Assert.Equal({"3", CStr(3 - round), CStr(3 - round)}, main.ListView1.Items.Cast(Of ListViewItem).Select(Function(row) row.SubItems(1).Text))
                  Next
                  Assert.Contains(Host & ": The Following Players Lost All Tokens and Off the Bus... ", told)
+                 ' Bob stopped the bus again, so his deck is a new one.
+                 Assert.Equal(52, SavedDeckSize(1))
                  Deal(main)
                  Dim deleted As String() = Said()
                  Assert.Contains(Host & ": x Bob is Off the Bus and deleted from game x", deleted)
