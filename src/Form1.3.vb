@@ -209,48 +209,49 @@ Partial Public Class Form1
         ' Speech is sent before the file is read, so it goes out even when recovery fails.
         ListView1.Items.Clear()
         Try
-            Dim reader As New StreamReader(Application.StartupPath & "\StopTheBus.rbu")
-            Dim encryptline As String = ""
-            Dim decryptline As String = ""
-            Do While reader.Peek <> -1
-                encryptline = reader.ReadLine
-                decryptline = DecryptSpin(encryptline)
-                Dim lvi As New ListViewItem
-                ' Each decrypted line must hold at least 14 fields split on "|": 0 name, 1 to 11
-                ' list columns, 12 the deck text, 13 the last column. Fewer fields make row(n)
-                ' throw, which the Catch reports, and the read stops there.
-                Dim row As [String]() = decryptline.Split(New Char() {"|"c})
-                'place the lines back into in the list view, players name in item(0)
-                lvi.Text = row(0).ToString
-                ListView1.Items.Add(lvi)
-                lvi.SubItems.Add(row(1).ToString) 'players last round points in subitem(1)
-                lvi.SubItems.Add(row(2).ToString) 'players total points in subitem(2)
-                lvi.SubItems.Add(row(3).ToString) 'players last round in subitem(3)
-                ' Each row overwrites the label, so the round of the last line read is the one
-                ' kept. With an empty file the label keeps its earlier text.
-                lblRound.Text = row(3).ToString
-                lvi.SubItems.Add(row(4).ToString) 'players trickster
-                lvi.SubItems.Add(row(5).ToString) 'players duplicates last round
-                lvi.SubItems.Add(row(6).ToString) 'players duplicates this round
-                lvi.SubItems.Add(row(7).ToString) 'players duplicates total
-                lvi.SubItems.Add(row(8).ToString) 'players lost token list
-                lvi.SubItems.Add(row(9).ToString) 'players got 3 of a kind
-                lvi.SubItems.Add(row(10).ToString) 'players lost all tokens
+            Using reader As New StreamReader(Application.StartupPath & "\StopTheBus.rbu")
+                Dim encryptline As String = ""
+                Dim decryptline As String = ""
+                Do While reader.Peek <> -1
+                    encryptline = reader.ReadLine
+                    decryptline = DecryptSpin(encryptline)
+                    Dim lvi As New ListViewItem
+                    ' Each decrypted line must hold at least 14 fields split on "|": 0 name, 1 to 11
+                    ' list columns, 12 the deck text, 13 the last column. Fewer fields make row(n)
+                    ' throw, which the Catch reports, and the read stops there.
+                    Dim row As [String]() = decryptline.Split(New Char() {"|"c})
+                    'place the lines back into in the list view, players name in item(0)
+                    lvi.Text = row(0).ToString
+                    ListView1.Items.Add(lvi)
+                    lvi.SubItems.Add(row(1).ToString) 'players last round points in subitem(1)
+                    lvi.SubItems.Add(row(2).ToString) 'players total points in subitem(2)
+                    lvi.SubItems.Add(row(3).ToString) 'players last round in subitem(3)
+                    ' Each row overwrites the label, so the round of the last line read is the one
+                    ' kept. With an empty file the label keeps its earlier text.
+                    lblRound.Text = row(3).ToString
+                    lvi.SubItems.Add(row(4).ToString) 'players trickster
+                    lvi.SubItems.Add(row(5).ToString) 'players duplicates last round
+                    lvi.SubItems.Add(row(6).ToString) 'players duplicates this round
+                    lvi.SubItems.Add(row(7).ToString) 'players duplicates total
+                    lvi.SubItems.Add(row(8).ToString) 'players lost token list
+                    lvi.SubItems.Add(row(9).ToString) 'players got 3 of a kind
+                    lvi.SubItems.Add(row(10).ToString) 'players lost all tokens
 
-                lvi.SubItems.Add(row(11).ToString) 'players updated cards
-                ' Field 13 is placed straight after field 11, so the list view columns skip the
-                ' deck field.
-                lvi.SubItems.Add(row(13).ToString) 'players spydar
-                ' The deck is keyed by player name, so a repeated name in the file makes Add throw
-                ' and ends the read at that line. Field 12 goes only into this dictionary, never
-                ' into the list view.
-                dicPlayerDeck.Add(row(0).ToString(), New DeckOfCards(row(12).ToString))
-            Loop
-            reader.Close()
+                    lvi.SubItems.Add(row(11).ToString) 'players updated cards
+                    ' Field 13 is placed straight after field 11, so the list view columns skip the
+                    ' deck field.
+                    lvi.SubItems.Add(row(13).ToString) 'players spydar
+                    ' The deck is keyed by player name, so a repeated name in the file makes Add throw
+                    ' and ends the read at that line. Field 12 goes only into this dictionary, never
+                    ' into the list view.
+                    dicPlayerDeck.Add(row(0).ToString(), New DeckOfCards(row(12).ToString))
+                Loop
+            End Using
         Catch ex As Exception
             MessageBox.Show("Error reading file." & ex.Message)
+            Exit Sub
         End Try
-        ' These controls are set whether or not the file was read without error.
+        ' These controls are set only when the file was read without error.
         btnStartGame.Enabled = False
         RecoverToolStripMenuItem.Enabled = False
         btnNextRound.Enabled = True

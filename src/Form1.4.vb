@@ -138,37 +138,37 @@ Partial Public Class Form1
         Try
             ' CreateText replaces any existing file, so each save writes the whole current list
             ' rather than appending to it.
-            Dim outputFile As StreamWriter = File.CreateText("StopTheBus.rbu")
-            Dim temp As String = ""
-            Dim encrypted As String = ""
-            Dim ctr As Integer
+            Using outputFile As StreamWriter = File.CreateText(Application.StartupPath & "\StopTheBus.rbu")
+                Dim temp As String = ""
+                Dim encrypted As String = ""
+                Dim ctr As Integer
 
-            For ctr = 0 To ListView1.Items.Count - 1
-                Dim XLiver As ListViewItem = ListView1.Items.Item(ctr)
+                For ctr = 0 To ListView1.Items.Count - 1
+                    Dim XLiver As ListViewItem = ListView1.Items.Item(ctr)
 
-                ' Field order on disk is the name, subitems 1 to 11, the deck cards, then subitem
-                ' 12. Each line ends with "|", so splitting it yields an empty last field. Readers
-                ' must follow this order.
-                temp = XLiver.SubItems(0).Text & "|" &
-                    XLiver.SubItems(1).Text & "|" &
-                    XLiver.SubItems(2).Text & "|" &
-                    XLiver.SubItems(3).Text & "|" &
-                    XLiver.SubItems(4).Text & "|" &
-                    XLiver.SubItems(5).Text & "|" &
-                    XLiver.SubItems(6).Text & "|" &
-                    XLiver.SubItems(7).Text & "|" &
-                    XLiver.SubItems(8).Text & "|" &
-                    XLiver.SubItems(9).Text & "|" &
-                    XLiver.SubItems(10).Text & "|" &
-                    XLiver.SubItems(11).Text & "|" &
-                    dicPlayerDeck(XLiver.SubItems(0).Text).DeckCards & "|" &
-                    XLiver.SubItems(12).Text & "|"
-                ' Each roster line is encrypted on its own and written as one line. btnListPlayers
-                ' reverses this with DecryptSpin line by line.
-                encrypted = EncryptSpin(temp)
-                outputFile.WriteLine(encrypted)
-            Next
-            outputFile.Close()
+                    ' Field order on disk is the name, subitems 1 to 11, the deck cards, then subitem
+                    ' 12. Each line ends with "|", so splitting it yields an empty last field. Readers
+                    ' must follow this order.
+                    temp = XLiver.SubItems(0).Text & "|" &
+                        XLiver.SubItems(1).Text & "|" &
+                        XLiver.SubItems(2).Text & "|" &
+                        XLiver.SubItems(3).Text & "|" &
+                        XLiver.SubItems(4).Text & "|" &
+                        XLiver.SubItems(5).Text & "|" &
+                        XLiver.SubItems(6).Text & "|" &
+                        XLiver.SubItems(7).Text & "|" &
+                        XLiver.SubItems(8).Text & "|" &
+                        XLiver.SubItems(9).Text & "|" &
+                        XLiver.SubItems(10).Text & "|" &
+                        XLiver.SubItems(11).Text & "|" &
+                        dicPlayerDeck(XLiver.SubItems(0).Text).DeckCards & "|" &
+                        XLiver.SubItems(12).Text & "|"
+                    ' Each roster line is encrypted on its own and written as one line. btnListPlayers
+                    ' reverses this with DecryptSpin line by line.
+                    encrypted = EncryptSpin(temp)
+                    outputFile.WriteLine(encrypted)
+                Next
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

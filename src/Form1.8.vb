@@ -13,23 +13,23 @@ Partial Public Class Form1
             Dim theline As String
             ' File.CreateText replaces any existing StopTheBus.rbu, so the file only ever holds
             ' the rows of the current table, one encrypted line per player.
-            Dim str As StreamWriter = File.CreateText("StopTheBus.rbu")
-            Dim encryptedstr As String
-            theline = ""
-            encryptedstr = ""
+            Using str As StreamWriter = File.CreateText(Application.StartupPath & "\StopTheBus.rbu")
+                Dim encryptedstr As String
+                theline = ""
+                encryptedstr = ""
 
-            For iNDEX = 0 To ListView1.Items.Count - 1
-                Dim item As ListViewItem = ListView1.Items(iNDEX)
-                ' Field order is columns 0 to 11, then the player's deck cards, then column 12,
-                ' each followed by "|". Anything reading the file must split in this order. A
-                ' player with no entry in dicPlayerDeck throws here, and the message box below
-                ' reports it.
-                theline = item.SubItems(0).Text & "|" & item.SubItems(1).Text & "|" & item.SubItems(2).Text & "|" & item.SubItems(3).Text & "|" & item.SubItems(4).Text & "|" & item.SubItems(5).Text & "|" & item.SubItems(6).Text & "|" & item.SubItems(7).Text & "|" & item.SubItems(8).Text & "|" & item.SubItems(9).Text & "|" & item.SubItems(10).Text & "|" & item.SubItems(11).Text & "|" & dicPlayerDeck(item.SubItems(0).Text).DeckCards & "|" & item.SubItems(12).Text & "|"
-                encryptedstr = EncryptSpin(theline)
-                str.WriteLine(encryptedstr)
-            Next
+                For iNDEX = 0 To ListView1.Items.Count - 1
+                    Dim item As ListViewItem = ListView1.Items(iNDEX)
+                    ' Field order is columns 0 to 11, then the player's deck cards, then column 12,
+                    ' each followed by "|". Anything reading the file must split in this order. A
+                    ' player with no entry in dicPlayerDeck throws here, and the message box below
+                    ' reports it.
+                    theline = item.SubItems(0).Text & "|" & item.SubItems(1).Text & "|" & item.SubItems(2).Text & "|" & item.SubItems(3).Text & "|" & item.SubItems(4).Text & "|" & item.SubItems(5).Text & "|" & item.SubItems(6).Text & "|" & item.SubItems(7).Text & "|" & item.SubItems(8).Text & "|" & item.SubItems(9).Text & "|" & item.SubItems(10).Text & "|" & item.SubItems(11).Text & "|" & dicPlayerDeck(item.SubItems(0).Text).DeckCards & "|" & item.SubItems(12).Text & "|"
+                    encryptedstr = EncryptSpin(theline)
+                    str.WriteLine(encryptedstr)
+                Next
 
-            str.Close()
+            End Using
 
         Catch myException As Exception
             MessageBox.Show(myException.Message)

@@ -38,22 +38,22 @@ Partial Public Class Form1
         If (IO.File.Exists("Monthly.txt")) Then
             Try
                 ListView2.Items.Clear()
-                Dim reader As System.IO.StreamReader = New System.IO.StreamReader("Monthly.txt")
-                Dim lvl As ListViewItem
-                Dim subine() As String
-                While reader.Peek <> -1
-                    lvl = New ListViewItem
-                    Dim newline As String = reader.ReadLine
+                Using reader As System.IO.StreamReader = New System.IO.StreamReader("Monthly.txt")
+                    Dim lvl As ListViewItem
+                    Dim subine() As String
+                    While reader.Peek <> -1
+                        lvl = New ListViewItem
+                        Dim newline As String = reader.ReadLine
 
-                    ' Each line of Monthly.txt is expected as "name|score". A line without a "|"
-                    ' throws here, and the whole load stops in the Catch with only the rows read
-                    ' so far.
-                    subine = newline.Split("|")
-                    lvl.Text = subine(0).ToString
-                    ListView2.Items.Add(lvl)
-                    lvl.SubItems.Add(subine(1).ToString)
-                End While
-                reader.Close()
+                        ' Each line of Monthly.txt is expected as "name|score". A line without a "|"
+                        ' throws here, and the whole load stops in the Catch with only the rows read
+                        ' so far.
+                        subine = newline.Split("|")
+                        lvl.Text = subine(0).ToString
+                        ListView2.Items.Add(lvl)
+                        lvl.SubItems.Add(subine(1).ToString)
+                    End While
+                End Using
             Catch ex As Exception
                 MessageBox.Show("Error reading file." & ex.Message)
             End Try

@@ -34,7 +34,7 @@ Public MustInherit Class Room
         ui.Start()
         Environment.SetEnvironmentVariable("VZDAPI_CHAT", chatFile)
         Environment.SetEnvironmentVariable("VZDAPI_AVATAR", Host)
-        ' The program reads its save file from its start-up folder and writes it to the current one.
+        ' The program keeps its save file in its start-up folder and Monthly.txt in the current one.
         Environment.CurrentDirectory = Application.StartupPath
     End Sub
 
