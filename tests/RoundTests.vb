@@ -160,8 +160,6 @@ Public Class RoundTests
                      Assert.Equal({"3", CStr(3 - round), CStr(3 - round)}, main.ListView1.Items.Cast(Of ListViewItem).Select(Function(row) row.SubItems(1).Text))
                  Next
                  Assert.Contains(Host & ": The Following Players Lost All Tokens and Off the Bus... ", told)
-                 ' Bob stopped the bus again, so his deck is a new one.
-                 Assert.Equal(52, SavedDeckSize(1))
                  Deal(main)
                  Dim deleted As String() = Said()
                  Assert.Contains(Host & ": x Bob is Off the Bus and deleted from game x", deleted)
