@@ -603,11 +603,11 @@ Partial Public Class Form1
 
 
     ''' <summary>
-    ''' The first row whose points column (2) holds this score. Only that column is searched, since
-    ''' the same number can stand in another column, such as the tokens.
+    ''' The first row whose points column (2, or the one given) holds this score. Only that column is
+    ''' searched, since the same number can stand in another column, such as the tokens or the name.
     ''' </summary>
-    Private Function FindItemWithScore(ByVal rows As ListView, ByVal score As Integer) As ListViewItem
-        Return rows.Items.Cast(Of ListViewItem)().First(Function(row) CInt(row.SubItems(2).Text) = score)
+    Private Function FindItemWithScore(ByVal rows As ListView, ByVal score As Integer, Optional ByVal column As Integer = 2) As ListViewItem
+        Return rows.Items.Cast(Of ListViewItem)().First(Function(row) CInt(row.SubItems(column).Text) = score)
     End Function
 
 End Class

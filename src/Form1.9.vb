@@ -114,7 +114,7 @@ Partial Public Class Form1
                         tempList = New List(Of String)
                         For i = 0 To scoreList.Count - 1
                             ' Only the score column (1) is matched, since a name can start with the same digits.
-                            Dim newItem As ListViewItem = listViewTemp.Items.Cast(Of ListViewItem)().First(Function(row) CInt(row.SubItems(1).Text) = scoreList(i))
+                            Dim newItem As ListViewItem = FindItemWithScore(listViewTemp, scoreList(i), 1)
                             ' The matched row is removed so that a second player with the same
                             ' score is found next, rather than the same row again.
                             listViewTemp.Items.RemoveAt(newItem.Index)
