@@ -109,8 +109,8 @@ Public Class StartTests
                         Loop Until My.Settings.AlwaysOnTop = "No"
                         My.Settings.Reload()
                         AppDomain.CurrentDomain.SetData("AlwaysOnTop", My.Settings.AlwaysOnTop)
-                        main.Dispose()
-                        ' Under Mono the disposed main window does not always end the program's loop.
+                        ' Ends the program's loop. Under Mono, disposing the window here at times left the loop
+                        ' running, or threw in its ToolTip's Dispose.
                         Application.ExitThread()
                     End Sub)
     End Sub
