@@ -344,11 +344,11 @@ Partial Public Class Form1
             For Each window In GetWindows(notepad)
                 windowText = GetWindowText(window)
                 If windowText = "Cancel" Then
-                    SendMessage(window, &H201, IntPtr.Zero, IntPtr.Zero) 'Press and release Cancel button
-                    SendMessage(window, &H202, IntPtr.Zero, IntPtr.Zero)
-                    SendMessage(window, &HF3, 1, IntPtr.Zero)
-                    PostMessage(window, &H201, 0, &H10001) 'Repeat click
-                    PostMessage(window, &H202, 0, &H10001)
+                    SendMessage(window, WM_LBUTTONDOWN, IntPtr.Zero, IntPtr.Zero) 'Press and release Cancel button
+                    SendMessage(window, WM_LBUTTONUP, IntPtr.Zero, IntPtr.Zero)
+                    SendMessage(window, BM_SETSTATE, 1, IntPtr.Zero)
+                    PostMessage(window, WM_LBUTTONDOWN, 0, &H10001) 'Repeat click
+                    PostMessage(window, WM_LBUTTONUP, 0, &H10001)
                     Exit For
                 End If
             Next
@@ -357,21 +357,21 @@ Partial Public Class Form1
 
     Public Function GetWindows(ByVal ParentWindowHandle As IntPtr) As IntPtr()
         Dim i As Integer = 0
-        Dim DesktopWindow As IntPtr = GetWindow(ParentWindowHandle, 5)
+        Dim DesktopWindow As IntPtr = GetWindow(ParentWindowHandle, GetWindowType.GW_CHILD)
         Dim Windows() As IntPtr
         Do Until DesktopWindow.Equals(IntPtr.Zero)
             ReDim Preserve Windows(i)
             Windows(i) = DesktopWindow
-            DesktopWindow = GetWindow(DesktopWindow, 2&)
+            DesktopWindow = GetWindow(DesktopWindow, GW_HWNDNEXT)
             i = i + 1
         Loop
         Return Windows
     End Function
 
     Public Function GetWindowText(ByVal WindowHandle As IntPtr) As String
-        Dim length As IntPtr = SendMessage(WindowHandle, &HE, IntPtr.Zero, IntPtr.Zero)
+        Dim length As IntPtr = SendMessage(WindowHandle, WM_GETTEXTLENGTH, IntPtr.Zero, IntPtr.Zero)
         Dim buffer As New System.Text.StringBuilder(length.ToInt32 + 1)
-        Dim result_length As IntPtr = SendMessage(WindowHandle, &HD, length.ToInt32 + 1, buffer)
+        Dim result_length As IntPtr = SendMessage(WindowHandle, WM_GETTEXT, length.ToInt32 + 1, buffer)
         Return buffer.ToString
     End Function
 
