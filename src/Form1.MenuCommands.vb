@@ -39,19 +39,19 @@ Partial Public Class Form1
             Try
                 ListView2.Items.Clear()
                 Using reader As System.IO.StreamReader = New System.IO.StreamReader("Monthly.txt")
-                    Dim lvl As ListViewItem
-                    Dim subine() As String
+                    Dim row As ListViewItem
+                    Dim fields() As String
                     While reader.Peek <> -1
-                        lvl = New ListViewItem
+                        row = New ListViewItem
                         Dim newline As String = reader.ReadLine
 
                         ' Each line of Monthly.txt is expected as "name|score". A line without a "|"
                         ' throws here, and the whole load stops in the Catch with only the rows read
                         ' so far.
-                        subine = newline.Split("|")
-                        lvl.Text = subine(0).ToString
-                        ListView2.Items.Add(lvl)
-                        lvl.SubItems.Add(subine(1).ToString)
+                        fields = newline.Split("|")
+                        row.Text = fields(0).ToString
+                        ListView2.Items.Add(row)
+                        row.SubItems.Add(fields(1).ToString)
                     End While
                 End Using
             Catch ex As Exception
@@ -78,11 +78,10 @@ Partial Public Class Form1
                     DapiSpeak(txt, 5000)
                     Delay(TalkDelay)
                     Dim numPlayers As Integer
-                    Dim score As Integer
                     Dim oldScore As Integer
-                    Dim countTie As Integer
+                    Dim place As Integer
                     Dim tempList As List(Of String)
-                    Dim line As String()
+                    Dim nameAndScore As String()
                     Dim tieCount As Integer
                     Try
                         Dim scoreList As New ArrayList
@@ -110,7 +109,7 @@ Partial Public Class Form1
                         scoreList.Sort()
                         scoreList.Reverse()
                         oldScore = 0
-                        countTie = 0
+                        place = 0
                         tempList = New List(Of String)
                         For i = 0 To scoreList.Count - 1
                             ' Only the score column (1) is matched, since a name can start with the same digits.
@@ -119,23 +118,23 @@ Partial Public Class Form1
                             ' score is found next, rather than the same row again.
                             listViewTemp.Items.RemoveAt(newItem.Index)
 
-                            ' oldScore starts at 0, so countTie stays 0 until a score other than 0
+                            ' oldScore starts at 0, so place stays 0 until a score other than 0
                             ' appears. If every score is 0, nothing is added to tempList and only
                             ' the end line and count are spoken.
                             If oldScore <> CInt(scoreList(i)) Then
                                 oldScore = CInt(scoreList(i))
-                                countTie += 1
+                                place += 1
                             End If
-                            If countTie > 0 Then
+                            If place > 0 Then
                                 tempList.Add(newItem.SubItems(0).Text & " = " & newItem.SubItems(1).Text)
                             End If
                         Next
                         For Each outputLine As String In tempList
-                            line = outputLine.Split("=")
+                            nameAndScore = outputLine.Split("=")
                             ' The score is parsed back out of "name = score" to look up how many
                             ' players share it.
-                            score = scoreCount.Item(CType(line(1).Trim, Integer))
-                            If score > 1 Then
+                            tieCount = scoreCount.Item(CType(nameAndScore(1).Trim, Integer))
+                            If tieCount > 1 Then
                                 txt = outputLine & "  tie"
                                 DapiSpeak(txt, 5000)
                                 Delay(TalkDelay)
@@ -504,9 +503,9 @@ Partial Public Class Form1
         Delay(TalkDelay)
         DapiSpeak(winner, 5000)
         ' Each call is kept as "name|round", in the list and in the settings, for Recover.
-        list.Add(winner & "|" & eachRound)
+        dpWinners.Add(winner & "|" & eachRound)
         Dim saved As New System.Collections.Specialized.StringCollection
-        For Each called As String In list
+        For Each called As String In dpWinners
             saved.Add(called)
         Next
         My.Settings.DPWinners = saved

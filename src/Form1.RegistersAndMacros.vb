@@ -144,25 +144,25 @@ Partial Public Class Form1
                 Dim ctr As Integer
 
                 For ctr = 0 To ListView1.Items.Count - 1
-                    Dim XLiver As ListViewItem = ListView1.Items.Item(ctr)
+                    Dim item As ListViewItem = ListView1.Items.Item(ctr)
 
                     ' Field order on disk is the name, subitems 1 to 11, the deck cards, then subitem
                     ' 12. Each line ends with "|", so splitting it yields an empty last field. Readers
                     ' must follow this order.
-                    temp = XLiver.SubItems(0).Text & "|" &
-                        XLiver.SubItems(1).Text & "|" &
-                        XLiver.SubItems(2).Text & "|" &
-                        XLiver.SubItems(3).Text & "|" &
-                        XLiver.SubItems(4).Text & "|" &
-                        XLiver.SubItems(5).Text & "|" &
-                        XLiver.SubItems(6).Text & "|" &
-                        XLiver.SubItems(7).Text & "|" &
-                        XLiver.SubItems(8).Text & "|" &
-                        XLiver.SubItems(9).Text & "|" &
-                        XLiver.SubItems(10).Text & "|" &
-                        XLiver.SubItems(11).Text & "|" &
-                        dicPlayerDeck(XLiver.SubItems(0).Text).DeckCards & "|" &
-                        XLiver.SubItems(12).Text & "|"
+                    temp = item.SubItems(0).Text & "|" &
+                        item.SubItems(1).Text & "|" &
+                        item.SubItems(2).Text & "|" &
+                        item.SubItems(3).Text & "|" &
+                        item.SubItems(4).Text & "|" &
+                        item.SubItems(5).Text & "|" &
+                        item.SubItems(6).Text & "|" &
+                        item.SubItems(7).Text & "|" &
+                        item.SubItems(8).Text & "|" &
+                        item.SubItems(9).Text & "|" &
+                        item.SubItems(10).Text & "|" &
+                        item.SubItems(11).Text & "|" &
+                        dicPlayerDeck(item.SubItems(0).Text).DeckCards & "|" &
+                        item.SubItems(12).Text & "|"
                     ' Each roster line is encrypted on its own and written as one line. btnListPlayers
                     ' reverses this with DecryptSpin line by line.
                     encrypted = EncryptSpin(temp)

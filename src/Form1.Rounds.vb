@@ -336,12 +336,12 @@ Partial Public Class Form1
 
     Private Sub TimerCancelESPMail_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerCancelESPMail.Tick
 
-        Dim notepad As IntPtr
+        Dim espMailWindow As IntPtr
         Dim window As IntPtr
         Dim windowText As String
-        notepad = FindWindow(Nothing, "ESP Mail")
-        If notepad <> 0 Then
-            For Each window In GetWindows(notepad)
+        espMailWindow = FindWindow(Nothing, "ESP Mail")
+        If espMailWindow <> 0 Then
+            For Each window In GetWindows(espMailWindow)
                 windowText = GetWindowText(window)
                 If windowText = "Cancel" Then
                     SendMessage(window, WM_LBUTTONDOWN, IntPtr.Zero, IntPtr.Zero) 'Press and release Cancel button
@@ -357,12 +357,12 @@ Partial Public Class Form1
 
     Public Function GetWindows(ByVal ParentWindowHandle As IntPtr) As IntPtr()
         Dim i As Integer = 0
-        Dim DesktopWindow As IntPtr = GetWindow(ParentWindowHandle, GetWindowType.GW_CHILD)
+        Dim childWindow As IntPtr = GetWindow(ParentWindowHandle, GetWindowType.GW_CHILD)
         Dim Windows() As IntPtr
-        Do Until DesktopWindow.Equals(IntPtr.Zero)
+        Do Until childWindow.Equals(IntPtr.Zero)
             ReDim Preserve Windows(i)
-            Windows(i) = DesktopWindow
-            DesktopWindow = GetWindow(DesktopWindow, GW_HWNDNEXT)
+            Windows(i) = childWindow
+            childWindow = GetWindow(childWindow, GW_HWNDNEXT)
             i = i + 1
         Loop
         Return Windows

@@ -13,20 +13,20 @@ Partial Public Class Form1
             Dim theline As String
             ' File.CreateText replaces any existing StopTheBus.rbu, so the file only ever holds
             ' the rows of the current table, one encrypted line per player.
-            Using str As StreamWriter = File.CreateText(Application.StartupPath & "\StopTheBus.rbu")
+            Using writer As StreamWriter = File.CreateText(Application.StartupPath & "\StopTheBus.rbu")
                 Dim encryptedstr As String
                 theline = ""
                 encryptedstr = ""
 
-                For iNDEX = 0 To ListView1.Items.Count - 1
-                    Dim item As ListViewItem = ListView1.Items(iNDEX)
+                For index = 0 To ListView1.Items.Count - 1
+                    Dim item As ListViewItem = ListView1.Items(index)
                     ' Field order is columns 0 to 11, then the player's deck cards, then column 12,
                     ' each followed by "|". Anything reading the file must split in this order. A
                     ' player with no entry in dicPlayerDeck throws here, and the message box below
                     ' reports it.
                     theline = item.SubItems(0).Text & "|" & item.SubItems(1).Text & "|" & item.SubItems(2).Text & "|" & item.SubItems(3).Text & "|" & item.SubItems(4).Text & "|" & item.SubItems(5).Text & "|" & item.SubItems(6).Text & "|" & item.SubItems(7).Text & "|" & item.SubItems(8).Text & "|" & item.SubItems(9).Text & "|" & item.SubItems(10).Text & "|" & item.SubItems(11).Text & "|" & dicPlayerDeck(item.SubItems(0).Text).DeckCards & "|" & item.SubItems(12).Text & "|"
                     encryptedstr = EncryptSpin(theline)
-                    str.WriteLine(encryptedstr)
+                    writer.WriteLine(encryptedstr)
                 Next
 
             End Using
@@ -47,19 +47,19 @@ Partial Public Class Form1
         TalkDelay = My.Settings.TalkDelay
         ESPDelay = My.Settings.ESPDelay
 
-        Dim fileStr As Object
+        Dim buffer As Object
         ' The buffer of NUL characters and its own length are passed together to DapiGetText.
-        fileStr = New String(Chr(0), 32678)
+        buffer = New String(Chr(0), 32678)
         Dim count As Integer = 0
         Dim spinsendcount As Integer = 0
 
 
         Dim sendstoken As Boolean = False
-        RichTextBox1.Text = DapiGetText(fileStr, Len(fileStr), 5000)
+        RichTextBox1.Text = DapiGetText(buffer, Len(buffer), 5000)
         For jj = 0 To ListView1.Items.Count - 1
 
             Dim player As String = ListView1.Items(jj).Text
-            Dim myStr As String = "ESP from " & player & ": SpinSend|"
+            Dim checkESPText As String = "ESP from " & player & ": SpinSend|"
             For kk = RichTextBox1.Lines.Length - 1 To 0 Step -1
                 Dim line As String = RichTextBox1.Lines(kk)
 
@@ -78,51 +78,51 @@ Partial Public Class Form1
 
                 ' Only the newest matching line is used. Every branch below leaves the loop, so a
                 ' rejected latest send is not replaced by an older one.
-                If line.StartsWith(myStr) Then
+                If line.StartsWith(checkESPText) Then
 
 
                     spinsendcount = spinsendcount + 1
-                    Dim line1 As String = line.Substring(myStr.Length)
-                    Dim result2 As String()
-                    result2 = line1.Split("|")
+                    Dim payload As String = line.Substring(checkESPText.Length)
+                    Dim fields As String()
+                    fields = payload.Split("|")
 
                     Dim decstr As String
                     ' The decrypted payload has at least five "|" fields. Field 0 is the round
                     ' score, 2 is the card string, 3 is the stopped-the-bus flag, and 4 must match
                     ' column 9.
-                    decstr = DecryptSpin(result2(0))
-                    result2 = decstr.Split("|")
+                    decstr = DecryptSpin(fields(0))
+                    fields = decstr.Split("|")
 
                     Dim score As Integer
                     ' A short payload or a non-integer score rejects the send. The player stays
                     ' unsent and is picked up by a later check.
-                    If result2.Length < 5 OrElse Not Integer.TryParse(result2(0), score) Then
+                    If fields.Length < 5 OrElse Not Integer.TryParse(fields(0), score) Then
                         Exit For
                     End If
 
                     ' Field 4 must equal column 9's text exactly, or the send is ignored.
-                    If result2(4) <> ListView1.Items(jj).SubItems(9).Text Then
+                    If fields(4) <> ListView1.Items(jj).SubItems(9).Text Then
                         Exit For
                     End If
 
-                    ListView1.Items(jj).SubItems(4).Text = result2(2)
+                    ListView1.Items(jj).SubItems(4).Text = fields(2)
 
                     If ListView1.Items(jj).SubItems(2).Text <> "" Then
                         ' Column 2 is the running game total, and an empty cell means a first
                         ' score. For example, "12" plus a payload score of "7" gives "19".
-                        ListView1.Items(jj).SubItems(2).Text = CInt(ListView1.Items(jj).SubItems(2).Text) + result2(0)
+                        ListView1.Items(jj).SubItems(2).Text = CInt(ListView1.Items(jj).SubItems(2).Text) + fields(0)
                     Else
-                        ListView1.Items(jj).SubItems(2).Text = result2(0)
+                        ListView1.Items(jj).SubItems(2).Text = fields(0)
                     End If
 
                     ' Column 11 keeps only this round's score. GetLowestPlayers ranks players by
                     ' it.
-                    ListView1.Items(jj).SubItems(11).Text = result2(0)
+                    ListView1.Items(jj).SubItems(11).Text = fields(0)
 
-                    ListView1.Items(jj).SubItems(8).Text = result2(3)
+                    ListView1.Items(jj).SubItems(8).Text = fields(3)
 
                     ' Field 3 must be "True" or "False" text, or the conversion throws.
-                    If result2(3) = True Then
+                    If fields(3) = True Then
                         Dim cardDeck As DeckOfCards = New DeckOfCards
                         cardDeck.ShuffleCards()
                         cardDeck.ShuffleCards()
@@ -140,7 +140,7 @@ Partial Public Class Form1
                     ListView1.Items(jj).SubItems(7).Text = True
 
                     ' Column 5 is changed only when the three cards share a rank.
-                    Check3OfKind(result2(2), jj)
+                    Check3OfKind(fields(2), jj)
                     Exit For
                 End If
 
@@ -163,18 +163,18 @@ Partial Public Class Form1
         TalkDelay = My.Settings.TalkDelay
         ESPDelay = My.Settings.ESPDelay
 
-        Dim fileStr As Object
-        fileStr = New String(Chr(0), 32678)
+        Dim buffer As Object
+        buffer = New String(Chr(0), 32678)
         Dim count As Integer = 0
         Dim spinsendcount As Integer = 0
 
 
         Dim sendstoken As Boolean = False
-        RichTextBox1.Text = DapiGetText(fileStr, Len(fileStr), 5000)
+        RichTextBox1.Text = DapiGetText(buffer, Len(buffer), 5000)
         For jj = 0 To ListView1.Items.Count - 1
 
             Dim player As String = ListView1.Items(jj).Text
-            Dim myStr As String = "ESP from " & player & ": SpinSend|"
+            Dim checkESPText As String = "ESP from " & player & ": SpinSend|"
             For kk = RichTextBox1.Lines.Length - 1 To 0 Step -1
                 Dim line As String = RichTextBox1.Lines(kk)
 
@@ -187,48 +187,48 @@ Partial Public Class Form1
                 End If
 
 
-                If line.StartsWith(myStr) Then
+                If line.StartsWith(checkESPText) Then
 
 
                     spinsendcount = spinsendcount + 1
 
-                    Dim line1 As String = line.Substring(myStr.Length)
+                    Dim payload As String = line.Substring(checkESPText.Length)
 
-                    Dim result2 As String()
-                    result2 = line1.Split("|")
+                    Dim fields As String()
+                    fields = payload.Split("|")
 
                     Dim decstr As String
 
 
 
-                    decstr = DecryptSpin(result2(0))
+                    decstr = DecryptSpin(fields(0))
 
 
-                    result2 = decstr.Split("|")
+                    fields = decstr.Split("|")
 
                     Dim score As Integer
-                    If result2.Length < 5 OrElse Not Integer.TryParse(result2(0), score) Then
+                    If fields.Length < 5 OrElse Not Integer.TryParse(fields(0), score) Then
                         Exit For
                     End If
 
-                    If result2(4) <> ListView1.Items(jj).SubItems(9).Text Then
+                    If fields(4) <> ListView1.Items(jj).SubItems(9).Text Then
                         Exit For
                     End If
 
-                    ListView1.Items(jj).SubItems(4).Text = result2(2).ToString
+                    ListView1.Items(jj).SubItems(4).Text = fields(2).ToString
 
                     If ListView1.Items(jj).SubItems(2).Text <> "" Then
-                        ListView1.Items(jj).SubItems(2).Text = CInt(ListView1.Items(jj).SubItems(2).Text) + result2(0)
+                        ListView1.Items(jj).SubItems(2).Text = CInt(ListView1.Items(jj).SubItems(2).Text) + fields(0)
                     Else
-                        ListView1.Items(jj).SubItems(2).Text = result2(0)
+                        ListView1.Items(jj).SubItems(2).Text = fields(0)
                     End If
 
 
-                    ListView1.Items(jj).SubItems(11).Text = result2(0)
+                    ListView1.Items(jj).SubItems(11).Text = fields(0)
 
-                    ListView1.Items(jj).SubItems(8).Text = result2(3)
+                    ListView1.Items(jj).SubItems(8).Text = fields(3)
 
-                    If result2(3) = True Then
+                    If fields(3) = True Then
                         Dim cardDeck As DeckOfCards = New DeckOfCards
                         cardDeck.ShuffleCards()
                         cardDeck.ShuffleCards()
@@ -245,7 +245,7 @@ Partial Public Class Form1
                     ListView1.Items(jj).SubItems(7).Text = True
 
 
-                    Check3OfKind(result2(2), jj)
+                    Check3OfKind(fields(2), jj)
                     Exit For
                 End If
 
@@ -583,9 +583,9 @@ Partial Public Class Form1
         Dim tokenOffBusStr As String = ""
 
         For j = 0 To ListView1.Items.Count - 1
-            Dim myScores As String
+            Dim player As String
 
-            myScores = ListView1.Items(j).Text
+            player = ListView1.Items(j).Text
 
             If ListView1.Items(j).SubItems(1).Text = 0 Then
                 ListView1.Items(j).SubItems(2).Text = 0
@@ -598,7 +598,7 @@ Partial Public Class Form1
                 ListView1.Items(j).SubItems(11).Text = 0
 
                 ListView1.Items(j).SubItems(12).Text = 0
-                tokenOffBusStr = tokenOffBusStr & myScores & ","
+                tokenOffBusStr = tokenOffBusStr & player & ","
             End If
         Next
 
@@ -712,7 +712,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub LoadData()
 
-        Me.dicPlayer.Clear()
+        Me.dicMonthlyScores.Clear()
         If System.IO.File.Exists("Monthly.txt") = True Then
             Dim fileReader As System.IO.StreamReader
             fileReader = New System.IO.StreamReader("Monthly.txt")
@@ -727,7 +727,7 @@ Partial Public Class Form1
                 If stringReader <> "" Then
                     Dim result As String()
                     result = stringReader.Split("|")
-                    Me.dicPlayer.Add(result(0), CInt(result(1)))
+                    Me.dicMonthlyScores.Add(result(0), CInt(result(1)))
                 End If
                 stringReader = fileReader.ReadLine()
 
@@ -758,12 +758,12 @@ Partial Public Class Form1
                     Dim valueScore As Integer = CInt(item.SubItems(2).Text)
 
 
-                    If Me.dicPlayer.ContainsKey(key) Then
-                        Dim val As Integer = Me.dicPlayer(key)
+                    If Me.dicMonthlyScores.ContainsKey(key) Then
+                        Dim val As Integer = Me.dicMonthlyScores(key)
                         val = (val + valueScore)
-                        Me.dicPlayer(key) = val
+                        Me.dicMonthlyScores(key) = val
                     Else
-                        Me.dicPlayer.Add(key, valueScore)
+                        Me.dicMonthlyScores.Add(key, valueScore)
                     End If
 
                 Next
@@ -785,7 +785,7 @@ Partial Public Class Form1
         ' LoadData reads.
         writer = New System.IO.StreamWriter("Monthly.txt")
         Dim item As KeyValuePair(Of String, Integer)
-        For Each item In dicPlayer
+        For Each item In dicMonthlyScores
             writer.WriteLine(item.Key & "|" & item.Value & "|")
         Next
         writer.Close()

@@ -273,7 +273,7 @@ Partial Public Class Form1
         JackpotToolStripMenuItem.Enabled = True
         TiebreakerToolStripMenuItem.Enabled = True
         Form5.TextBoxTotalJackpotAmount.Text = My.Settings.JackpotTotal
-        list = My.Settings.DPWinners
+        dpWinners = My.Settings.DPWinners
 
         ' Ascending order sorts the rows by item text, the player name.
         ListView1.Sorting = SortOrder.Ascending 'Sort the items
@@ -383,36 +383,36 @@ Partial Public Class Form1
 
         'read host name out of the chat window
 
-        Dim zap As Object = New [String](Chr(0), 32678)
+        Dim buffer As Object = New [String](Chr(0), 32678)
         ' A buffer of 32678 NUL characters is passed with its length; the text returned replaces
         ' the box so its Lines can be searched.
-        RichTextBox1.Text = DapiGetText(zap, Len(zap), 5000)
+        RichTextBox1.Text = DapiGetText(buffer, Len(buffer), 5000)
         Dim line As String
-        Dim strlink As String()
-        Dim strdestination As String
+        Dim nameAndText As String()
+        Dim speaker As String
         Dim keyword As String = "** Welcome to the Game of Stop the Bus **"
         Dim position As Integer
         ' With no chat text this is -1 and the loop does not run.
-        Dim ilink = RichTextBox1.Lines.Length - 1
+        Dim lastLine = RichTextBox1.Lines.Length - 1
         Dim match As Boolean
         ' Scanning runs from the newest chat line back, so the latest welcome line decides the
-        ' host. Host is always set from strdestination, so the comparison always holds and the
+        ' host. Host is always set from speaker, so the comparison always holds and the
         ' loop stops at the first match found.
-        For i = ilink To 0 Step -1
+        For i = lastLine To 0 Step -1
             line = RichTextBox1.Lines(i)
             'search the line for a keyword. If it contains the keyword, get the host name.
             position = line.IndexOf(keyword)
             If position <> -1 Then
                 'get the host name
-                strlink = line.Split(New Char() {":"c})
-                strdestination = strlink(0).Substring(0)
+                nameAndText = line.Split(New Char() {":"c})
+                speaker = nameAndText(0).Substring(0)
                 match = False
-                Dim host As String = strdestination
+                Dim host As String = speaker
                 My.Settings.HostName = host
                 My.Settings.Save()
                 DapiSpeak("Your Host is " & host, 5000)
                 Delay(TalkDelay)
-                If strdestination = host Then
+                If speaker = host Then
                     match = True
                     Exit For
                 End If
@@ -435,33 +435,33 @@ Partial Public Class Form1
         Delay(TalkDelay)
 
         'read host name out of the chat window
-        Dim zap As Object = New [String](Chr(0), 32678)
-        RichTextBox1.Text = DapiGetText(zap, Len(zap), 5000)
+        Dim buffer As Object = New [String](Chr(0), 32678)
+        RichTextBox1.Text = DapiGetText(buffer, Len(buffer), 5000)
         Dim line As String
-        Dim strlink As String()
-        Dim strdestination As String
+        Dim nameAndText As String()
+        Dim speaker As String
         Dim keyword As String = "** Welcome to the Game of Stop the Bus **"
         Dim position As Integer
-        Dim ilink = RichTextBox1.Lines.Length - 1
+        Dim lastLine = RichTextBox1.Lines.Length - 1
         Dim match As Boolean
         btnGetRegisters.Select()
-        For i = ilink To 0 Step -1
+        For i = lastLine To 0 Step -1
             line = RichTextBox1.Lines(i)
             'search the line for a keyword. If it contains the keyword, get the host name.
             position = line.IndexOf(keyword)
             If position <> -1 Then
                 'get the host name
-                strlink = line.Split(New Char() {":"c})
-                strdestination = strlink(0).Substring(0)
+                nameAndText = line.Split(New Char() {":"c})
+                speaker = nameAndText(0).Substring(0)
                 match = False
-                Dim host As String = strdestination
+                Dim host As String = speaker
                 ' The host is announced only before round 5, and unlike Start Game it is not saved
                 ' here.
                 If eachRound < 5 Then
                     DapiSpeak("Your Host is " & host, 5000)
                     Delay(TalkDelay)
                 End If
-                If strdestination = host Then
+                If speaker = host Then
                     match = True
                     Exit For
                 End If
@@ -501,31 +501,31 @@ Partial Public Class Form1
         Delay(TalkDelay)
 
         'read host name out of the chat window
-        Dim zap As Object = New [String](Chr(0), 32678)
-        RichTextBox1.Text = DapiGetText(zap, Len(zap), 5000)
+        Dim buffer As Object = New [String](Chr(0), 32678)
+        RichTextBox1.Text = DapiGetText(buffer, Len(buffer), 5000)
         Dim line As String
-        Dim strlink As String()
-        Dim strdestination As String
+        Dim nameAndText As String()
+        Dim speaker As String
         Dim keyword As String = "** Welcome to the Game of Stop the Bus **"
         Dim position As Integer
-        Dim ilink = RichTextBox1.Lines.Length - 1
+        Dim lastLine = RichTextBox1.Lines.Length - 1
         Dim match As Boolean
         btnGetRegisters.Select()
-        For i = ilink To 0 Step -1
+        For i = lastLine To 0 Step -1
             line = RichTextBox1.Lines(i)
             'search the line for a keyword. If it contains the keyword, get the host name.
             position = line.IndexOf(keyword)
             If position <> -1 Then
                 'get the host name
-                strlink = line.Split(New Char() {":"c})
-                strdestination = strlink(0).Substring(0)
+                nameAndText = line.Split(New Char() {":"c})
+                speaker = nameAndText(0).Substring(0)
                 match = False
-                Dim host As String = strdestination
+                Dim host As String = speaker
                 If eachRound < 5 Then
                     DapiSpeak("Your Host is " & host, 5000)
                     Delay(TalkDelay)
                 End If
-                If strdestination = host Then
+                If speaker = host Then
                     match = True
                     Exit For
                 End If

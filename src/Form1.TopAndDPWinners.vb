@@ -30,44 +30,44 @@ Partial Public Class Form1
             ' Any exception in this block, including a score that CInt cannot parse, ends this
             ' list early with a message box; the DP winners are still announced afterwards.
             Try
-                Dim arLst As ArrayList = New ArrayList()
+                Dim scoreList As ArrayList = New ArrayList()
                 Dim lstItem As ListViewItem
-                Dim lstView As ListView = New ListView()
-                Dim hsTop As Dictionary(Of Integer, Integer) = New Dictionary(Of Integer, Integer)()
+                Dim listViewTemp As ListView = New ListView()
+                Dim scoreCount As Dictionary(Of Integer, Integer) = New Dictionary(Of Integer, Integer)()
 
-                ' Column 2 holds the score and must be numeric text. hsTop counts how many players
-                ' share each score, so 25, 25, 10 gives {25:2, 10:1}.
+                ' Column 2 holds the score and must be numeric text. scoreCount counts how many
+                ' players share each score, so 25, 25, 10 gives {25:2, 10:1}.
                 For Each lstItem In ListView1.Items
-                    arLst.Add(CInt(lstItem.SubItems.Item(2).Text))
+                    scoreList.Add(CInt(lstItem.SubItems.Item(2).Text))
                     ' Clones go into a scratch ListView so the removals below never touch
                     ' ListView1.
-                    lstView.Items.Add(lstItem.Clone)
-                    If hsTop.ContainsKey(CInt(lstItem.SubItems.Item(2).Text)) Then
-                        Dim tot As Integer = hsTop.Item(CInt(lstItem.SubItems.Item(2).Text))
+                    listViewTemp.Items.Add(lstItem.Clone)
+                    If scoreCount.ContainsKey(CInt(lstItem.SubItems.Item(2).Text)) Then
+                        Dim tot As Integer = scoreCount.Item(CInt(lstItem.SubItems.Item(2).Text))
                         tot = tot + 1
-                        hsTop.Item(CInt(lstItem.SubItems.Item(2).Text)) = tot
+                        scoreCount.Item(CInt(lstItem.SubItems.Item(2).Text)) = tot
                     Else
-                        hsTop.Add(CInt(lstItem.SubItems.Item(2).Text), 1)
+                        scoreCount.Add(CInt(lstItem.SubItems.Item(2).Text), 1)
                     End If
                 Next
 
                 ' Sort then Reverse gives descending order: 10, 25, 7, 25 becomes 25, 25, 10, 7.
-                arLst.Sort()
-                arLst.Reverse()
+                scoreList.Sort()
+                scoreList.Reverse()
 
                 Dim highscore As Integer = 0, i As Integer, placerCount As Integer = 0
                 Dim arrayListPlaces As List(Of String) = New List(Of String)
-                For i = 0 To arLst.Count - 1
+                For i = 0 To scoreList.Count - 1
                     ' The match is on the points column alone, searched from the start. Removing
                     ' each found item lets the next player with the same score be found rather than
                     ' the same one again.
-                    Dim itm As ListViewItem = FindItemWithScore(lstView, arLst(i))
-                    lstView.Items.RemoveAt(itm.Index)
+                    Dim itm As ListViewItem = FindItemWithScore(listViewTemp, scoreList(i))
+                    listViewTemp.Items.RemoveAt(itm.Index)
                     ' placerCount counts distinct scores, not players, so tied players share a
                     ' place. For scores 25, 25, 10, 7 the places are 1, 1, 2, 3, and a Top 2 list
                     ' announces three players.
-                    If (highscore <> CInt(arLst(i))) Then
-                        highscore = CInt(arLst(i))
+                    If (highscore <> CInt(scoreList(i))) Then
+                        highscore = CInt(scoreList(i))
                         placerCount = placerCount + 1
                     End If
 
@@ -85,11 +85,11 @@ Partial Public Class Form1
                 For Each item As String In arrayListPlaces
                     ' The score is read back from the text after the first "=", so a name
                     ' containing "=" would break this lookup.
-                    Dim hsChk As String() = item.Split(New Char() {"="c})
-                    Dim valueInt As Integer = hsTop.Item(CInt(hsChk(1).Trim()))
+                    Dim nameAndScore As String() = item.Split(New Char() {"="c})
+                    Dim tieCount As Integer = scoreCount.Item(CInt(nameAndScore(1).Trim()))
                     ' A count above 1 means another player holds the same score, so "tie" is
                     ' appended.
-                    If valueInt > 1 Then
+                    If tieCount > 1 Then
                         Sp = item & "  tie"
                         DapiSpeak(Sp, 5000)
                         Module1.Delay(TalkDelay)
@@ -114,33 +114,33 @@ Partial Public Class Form1
             DapiSpeak(Sp, 5000)
             Module1.Delay(TalkDelay)
             Try
-                Dim arLst As ArrayList = New ArrayList()
+                Dim scoreList As ArrayList = New ArrayList()
                 Dim lstItem As ListViewItem
-                Dim lstView As ListView = New ListView()
-                Dim hsTop As Dictionary(Of Integer, Integer) = New Dictionary(Of Integer, Integer)()
+                Dim listViewTemp As ListView = New ListView()
+                Dim scoreCount As Dictionary(Of Integer, Integer) = New Dictionary(Of Integer, Integer)()
 
                 For Each lstItem In ListView1.Items
-                    arLst.Add(CInt(lstItem.SubItems.Item(2).Text))
-                    lstView.Items.Add(lstItem.Clone)
-                    If hsTop.ContainsKey(CInt(lstItem.SubItems.Item(2).Text)) Then
-                        Dim tot As Integer = hsTop.Item(CInt(lstItem.SubItems.Item(2).Text))
+                    scoreList.Add(CInt(lstItem.SubItems.Item(2).Text))
+                    listViewTemp.Items.Add(lstItem.Clone)
+                    If scoreCount.ContainsKey(CInt(lstItem.SubItems.Item(2).Text)) Then
+                        Dim tot As Integer = scoreCount.Item(CInt(lstItem.SubItems.Item(2).Text))
                         tot = tot + 1
-                        hsTop.Item(CInt(lstItem.SubItems.Item(2).Text)) = tot
+                        scoreCount.Item(CInt(lstItem.SubItems.Item(2).Text)) = tot
                     Else
-                        hsTop.Add(CInt(lstItem.SubItems.Item(2).Text), 1)
+                        scoreCount.Add(CInt(lstItem.SubItems.Item(2).Text), 1)
                     End If
                 Next
 
-                arLst.Sort()
-                arLst.Reverse()
+                scoreList.Sort()
+                scoreList.Reverse()
 
                 Dim highscore As Integer = 0, i As Integer, placerCount As Integer = 0
                 Dim arrayListPlaces As List(Of String) = New List(Of String)
-                For i = 0 To arLst.Count - 1
-                    Dim itm As ListViewItem = FindItemWithScore(lstView, arLst(i))
-                    lstView.Items.RemoveAt(itm.Index)
-                    If (highscore <> CInt(arLst(i))) Then
-                        highscore = CInt(arLst(i))
+                For i = 0 To scoreList.Count - 1
+                    Dim itm As ListViewItem = FindItemWithScore(listViewTemp, scoreList(i))
+                    listViewTemp.Items.RemoveAt(itm.Index)
+                    If (highscore <> CInt(scoreList(i))) Then
+                        highscore = CInt(scoreList(i))
                         placerCount = placerCount + 1
                     End If
 
@@ -159,9 +159,9 @@ Partial Public Class Form1
                     End If
                 Next
                 For Each item As String In arrayListPlaces
-                    Dim hsChk As String() = item.Split(New Char() {"="c})
-                    Dim valueInt As Integer = hsTop.Item(CInt(hsChk(1).Trim()))
-                    If valueInt > 1 Then
+                    Dim nameAndScore As String() = item.Split(New Char() {"="c})
+                    Dim tieCount As Integer = scoreCount.Item(CInt(nameAndScore(1).Trim()))
+                    If tieCount > 1 Then
                         Sp = item & "  tie"
                         DapiSpeak(Sp, 5000)
                         Module1.Delay(TalkDelay)
@@ -184,33 +184,33 @@ Partial Public Class Form1
             DapiSpeak(Sp, 5000)
             Module1.Delay(TalkDelay)
             Try
-                Dim arLst As ArrayList = New ArrayList()
+                Dim scoreList As ArrayList = New ArrayList()
                 Dim lstItem As ListViewItem
-                Dim lstView As ListView = New ListView()
-                Dim hsTop As Dictionary(Of Integer, Integer) = New Dictionary(Of Integer, Integer)()
+                Dim listViewTemp As ListView = New ListView()
+                Dim scoreCount As Dictionary(Of Integer, Integer) = New Dictionary(Of Integer, Integer)()
 
                 For Each lstItem In ListView1.Items
-                    arLst.Add(CInt(lstItem.SubItems.Item(2).Text))
-                    lstView.Items.Add(lstItem.Clone)
-                    If hsTop.ContainsKey(CInt(lstItem.SubItems.Item(2).Text)) Then
-                        Dim tot As Integer = hsTop.Item(CInt(lstItem.SubItems.Item(2).Text))
+                    scoreList.Add(CInt(lstItem.SubItems.Item(2).Text))
+                    listViewTemp.Items.Add(lstItem.Clone)
+                    If scoreCount.ContainsKey(CInt(lstItem.SubItems.Item(2).Text)) Then
+                        Dim tot As Integer = scoreCount.Item(CInt(lstItem.SubItems.Item(2).Text))
                         tot = tot + 1
-                        hsTop.Item(CInt(lstItem.SubItems.Item(2).Text)) = tot
+                        scoreCount.Item(CInt(lstItem.SubItems.Item(2).Text)) = tot
                     Else
-                        hsTop.Add(CInt(lstItem.SubItems.Item(2).Text), 1)
+                        scoreCount.Add(CInt(lstItem.SubItems.Item(2).Text), 1)
                     End If
                 Next
 
-                arLst.Sort()
-                arLst.Reverse()
+                scoreList.Sort()
+                scoreList.Reverse()
 
                 Dim highscore As Integer = 0, i As Integer, placerCount As Integer = 0
                 Dim arrayListPlaces As List(Of String) = New List(Of String)
-                For i = 0 To arLst.Count - 1
-                    Dim itm As ListViewItem = FindItemWithScore(lstView, arLst(i))
-                    lstView.Items.RemoveAt(itm.Index)
-                    If (highscore <> CInt(arLst(i))) Then
-                        highscore = CInt(arLst(i))
+                For i = 0 To scoreList.Count - 1
+                    Dim itm As ListViewItem = FindItemWithScore(listViewTemp, scoreList(i))
+                    listViewTemp.Items.RemoveAt(itm.Index)
+                    If (highscore <> CInt(scoreList(i))) Then
+                        highscore = CInt(scoreList(i))
                         placerCount = placerCount + 1
                     End If
 
@@ -232,9 +232,9 @@ Partial Public Class Form1
                     End If
                 Next
                 For Each item As String In arrayListPlaces
-                    Dim hsChk As String() = item.Split(New Char() {"="c})
-                    Dim valueInt As Integer = hsTop.Item(CInt(hsChk(1).Trim()))
-                    If valueInt > 1 Then
+                    Dim nameAndScore As String() = item.Split(New Char() {"="c})
+                    Dim tieCount As Integer = scoreCount.Item(CInt(nameAndScore(1).Trim()))
+                    If tieCount > 1 Then
                         Sp = item & "  tie"
                         DapiSpeak(Sp, 5000)
                         Module1.Delay(TalkDelay)
@@ -257,33 +257,33 @@ Partial Public Class Form1
             DapiSpeak(Sp, 5000)
             Module1.Delay(TalkDelay)
             Try
-                Dim arLst As ArrayList = New ArrayList()
+                Dim scoreList As ArrayList = New ArrayList()
                 Dim lstItem As ListViewItem
-                Dim lstView As ListView = New ListView()
-                Dim hsTop As Dictionary(Of Integer, Integer) = New Dictionary(Of Integer, Integer)()
+                Dim listViewTemp As ListView = New ListView()
+                Dim scoreCount As Dictionary(Of Integer, Integer) = New Dictionary(Of Integer, Integer)()
 
                 For Each lstItem In ListView1.Items
-                    arLst.Add(CInt(lstItem.SubItems.Item(2).Text))
-                    lstView.Items.Add(lstItem.Clone)
-                    If hsTop.ContainsKey(CInt(lstItem.SubItems.Item(2).Text)) Then
-                        Dim tot As Integer = hsTop.Item(CInt(lstItem.SubItems.Item(2).Text))
+                    scoreList.Add(CInt(lstItem.SubItems.Item(2).Text))
+                    listViewTemp.Items.Add(lstItem.Clone)
+                    If scoreCount.ContainsKey(CInt(lstItem.SubItems.Item(2).Text)) Then
+                        Dim tot As Integer = scoreCount.Item(CInt(lstItem.SubItems.Item(2).Text))
                         tot = tot + 1
-                        hsTop.Item(CInt(lstItem.SubItems.Item(2).Text)) = tot
+                        scoreCount.Item(CInt(lstItem.SubItems.Item(2).Text)) = tot
                     Else
-                        hsTop.Add(CInt(lstItem.SubItems.Item(2).Text), 1)
+                        scoreCount.Add(CInt(lstItem.SubItems.Item(2).Text), 1)
                     End If
                 Next
 
-                arLst.Sort()
-                arLst.Reverse()
+                scoreList.Sort()
+                scoreList.Reverse()
 
                 Dim highscore As Integer = 0, i As Integer, placerCount As Integer = 0
                 Dim arrayListPlaces As List(Of String) = New List(Of String)
-                For i = 0 To arLst.Count - 1
-                    Dim itm As ListViewItem = FindItemWithScore(lstView, arLst(i))
-                    lstView.Items.RemoveAt(itm.Index)
-                    If (highscore <> CInt(arLst(i))) Then
-                        highscore = CInt(arLst(i))
+                For i = 0 To scoreList.Count - 1
+                    Dim itm As ListViewItem = FindItemWithScore(listViewTemp, scoreList(i))
+                    listViewTemp.Items.RemoveAt(itm.Index)
+                    If (highscore <> CInt(scoreList(i))) Then
+                        highscore = CInt(scoreList(i))
                         placerCount = placerCount + 1
                     End If
 
@@ -296,9 +296,9 @@ Partial Public Class Form1
                     End If
                 Next
                 For Each item As String In arrayListPlaces
-                    Dim hsChk As String() = item.Split(New Char() {"="c})
-                    Dim valueInt As Integer = hsTop.Item(CInt(hsChk(1).Trim()))
-                    If valueInt > 1 Then
+                    Dim nameAndScore As String() = item.Split(New Char() {"="c})
+                    Dim tieCount As Integer = scoreCount.Item(CInt(nameAndScore(1).Trim()))
+                    If tieCount > 1 Then
                         Sp = item & "  tie"
                         DapiSpeak(Sp, 5000)
                         Module1.Delay(TalkDelay)
@@ -321,33 +321,33 @@ Partial Public Class Form1
             DapiSpeak(Sp, 5000)
             Module1.Delay(TalkDelay)
             Try
-                Dim arLst As ArrayList = New ArrayList()
+                Dim scoreList As ArrayList = New ArrayList()
                 Dim lstItem As ListViewItem
-                Dim lstView As ListView = New ListView()
-                Dim hsTop As Dictionary(Of Integer, Integer) = New Dictionary(Of Integer, Integer)()
+                Dim listViewTemp As ListView = New ListView()
+                Dim scoreCount As Dictionary(Of Integer, Integer) = New Dictionary(Of Integer, Integer)()
 
                 For Each lstItem In ListView1.Items
-                    arLst.Add(CInt(lstItem.SubItems.Item(2).Text))
-                    lstView.Items.Add(lstItem.Clone)
-                    If hsTop.ContainsKey(CInt(lstItem.SubItems.Item(2).Text)) Then
-                        Dim tot As Integer = hsTop.Item(CInt(lstItem.SubItems.Item(2).Text))
+                    scoreList.Add(CInt(lstItem.SubItems.Item(2).Text))
+                    listViewTemp.Items.Add(lstItem.Clone)
+                    If scoreCount.ContainsKey(CInt(lstItem.SubItems.Item(2).Text)) Then
+                        Dim tot As Integer = scoreCount.Item(CInt(lstItem.SubItems.Item(2).Text))
                         tot = tot + 1
-                        hsTop.Item(CInt(lstItem.SubItems.Item(2).Text)) = tot
+                        scoreCount.Item(CInt(lstItem.SubItems.Item(2).Text)) = tot
                     Else
-                        hsTop.Add(CInt(lstItem.SubItems.Item(2).Text), 1)
+                        scoreCount.Add(CInt(lstItem.SubItems.Item(2).Text), 1)
                     End If
                 Next
 
-                arLst.Sort()
-                arLst.Reverse()
+                scoreList.Sort()
+                scoreList.Reverse()
 
                 Dim highscore As Integer = 0, i As Integer, placerCount As Integer = 0
                 Dim arrayListPlaces As List(Of String) = New List(Of String)
-                For i = 0 To arLst.Count - 1
-                    Dim itm As ListViewItem = FindItemWithScore(lstView, arLst(i))
-                    lstView.Items.RemoveAt(itm.Index)
-                    If (highscore <> CInt(arLst(i))) Then
-                        highscore = CInt(arLst(i))
+                For i = 0 To scoreList.Count - 1
+                    Dim itm As ListViewItem = FindItemWithScore(listViewTemp, scoreList(i))
+                    listViewTemp.Items.RemoveAt(itm.Index)
+                    If (highscore <> CInt(scoreList(i))) Then
+                        highscore = CInt(scoreList(i))
                         placerCount = placerCount + 1
                     End If
 
@@ -356,9 +356,9 @@ Partial Public Class Form1
                     End If
                 Next
                 For Each item As String In arrayListPlaces
-                    Dim hsChk As String() = item.Split(New Char() {"="c})
-                    Dim valueInt As Integer = hsTop.Item(CInt(hsChk(1).Trim()))
-                    If valueInt > 1 Then
+                    Dim nameAndScore As String() = item.Split(New Char() {"="c})
+                    Dim tieCount As Integer = scoreCount.Item(CInt(nameAndScore(1).Trim()))
+                    If tieCount > 1 Then
                         Sp = item & "  tie"
                         DapiSpeak(Sp, 5000)
                         Module1.Delay(TalkDelay)
@@ -384,7 +384,7 @@ Partial Public Class Form1
     ''' Speaks the DP winners called so far, or warns when none has been called.
     ''' </summary>
     Private Sub ListDPWinners()
-        If list.count = 0 Then
+        If dpWinners.count = 0 Then
             Dim message As String = "No players have been called!"
             Dim caption As String = "Players not found!"
             Dim buttons As MessageBoxButtons = MessageBoxButtons.OK
@@ -393,18 +393,18 @@ Partial Public Class Form1
             result = MessageBox.Show(message, caption, buttons, MessageBoxIcon.Warning)
             Return
         End If
-        Dim S1 = "The DP Winners are... "
-        DapiSpeak(S1, 5000)
+        Dim txt = "The DP Winners are... "
+        DapiSpeak(txt, 5000)
         Module1.Delay(TalkDelay)
-        For Each Player In list
-            Dim Stp As String = Player
+        For Each Player In dpWinners
+            Dim called As String = Player
             ' Only the field before the first "|" is spoken; any other fields are ignored here.
-            Dim Variable As String() = Stp.Split(New Char() {"|"c})
-            DapiSpeak(Variable(0), 5000)
+            Dim nameAndRound As String() = called.Split(New Char() {"|"c})
+            DapiSpeak(nameAndRound(0), 5000)
             Module1.Delay(TalkDelay)
         Next
-        S1 = "** End of List **"
-        DapiSpeak(S1, 5000)
+        txt = "** End of List **"
+        DapiSpeak(txt, 5000)
     End Sub
 
     Private Sub DeletePlayerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeletePlayerToolStripMenuItem.Click
@@ -412,29 +412,29 @@ Partial Public Class Form1
         ' There is no Return here, so the code below still runs with nothing selected: the loop
         ' does nothing, and the header and scores are refreshed anyway.
         If ListView1.SelectedItems.Count < 1 Then
-            Dim ms As String = "No player is selected to delete!"
-            Dim cz As String = "No Selected Player!"
-            Dim btn As MessageBoxButtons = MessageBoxButtons.OK
-            Dim rult As DialogResult
+            Dim msg As String = "No player is selected to delete!"
+            Dim title As String = "No Selected Player!"
+            Dim buttons As MessageBoxButtons = MessageBoxButtons.OK
+            Dim result As DialogResult
             ' Display the MessageBox.
-            rult = MessageBox.Show(ms, cz, btn, MessageBoxIcon.Warning)
+            result = MessageBox.Show(msg, title, buttons, MessageBoxIcon.Warning)
         End If
 
         ' Each selected player is confirmed one at a time; answering No keeps that player and
         ' moves on to the next one.
         For Each listitem As ListViewItem In ListView1.SelectedItems
-            Dim ms As String = "Are you sure you want to delete " & listitem.Text & "?"
-            Dim cz As String = "Delete Player?"
-            Dim btn As MessageBoxButtons = MessageBoxButtons.YesNo
-            Dim rult As DialogResult
+            Dim msg As String = "Are you sure you want to delete " & listitem.Text & "?"
+            Dim title As String = "Delete Player?"
+            Dim buttons As MessageBoxButtons = MessageBoxButtons.YesNo
+            Dim result As DialogResult
             ' Display the MessageBox.
-            rult = MessageBox.Show(ms, cz, btn, MessageBoxIcon.Question)
-            If rult = DialogResult.Yes Then
+            result = MessageBox.Show(msg, title, buttons, MessageBoxIcon.Question)
+            If result = DialogResult.Yes Then
                 listitem.Remove()
                 ' The removed item object is still held here, so its Text can be spoken after
                 ' removal.
-                Dim stmp As String = "x " & listitem.Text & " has been deleted from the game x"
-                DapiSpeak(stmp, 5000)
+                Dim txt As String = "x " & listitem.Text & " has been deleted from the game x"
+                DapiSpeak(txt, 5000)
                 Module1.Delay(TalkDelay)
             End If
         Next

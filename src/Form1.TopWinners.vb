@@ -42,37 +42,37 @@ Partial Public Class Form1
 
                 Try
 
-                    ' players holds the scores for ranking, pointsArray a searchable copy of the
-                    ' rows, and Dict how many rows share each score.
-                    Dim players As New ArrayList
-                    Dim pointsArray As New ListView
-                    Dim Dict As New Dictionary(Of Integer, Integer)
+                    ' scoreList holds the scores for ranking, listViewTemp a searchable copy of
+                    ' the rows, and scoreCount how many rows share each score.
+                    Dim scoreList As New ArrayList
+                    Dim listViewTemp As New ListView
+                    Dim scoreCount As New Dictionary(Of Integer, Integer)
 
                     For Each myRow As ListViewItem In ListView1.Items
 
                         ' CInt throws on a score cell that is not a number. The Catch below then
                         ' shows the message, and nothing after the intro is spoken.
-                        players.Add(CInt(myRow.SubItems(2).Text))
+                        scoreList.Add(CInt(myRow.SubItems(2).Text))
 
                         ' Clone is needed because a ListViewItem can belong to only one ListView.
                         ' Adding the original row would throw instead of copying it.
-                        pointsArray.Items.Add(myRow.Clone)
+                        listViewTemp.Items.Add(myRow.Clone)
 
                         ' The score text is converted to the Integer key, so "07" and "7" count as
                         ' the same score.
-                        If Dict.ContainsKey(myRow.SubItems(2).Text) Then
-                            Dim value As Integer = Dict.Item(myRow.SubItems(2).Text)
+                        If scoreCount.ContainsKey(myRow.SubItems(2).Text) Then
+                            Dim value As Integer = scoreCount.Item(myRow.SubItems(2).Text)
                             value += 1
-                            Dict.Item(myRow.SubItems(2).Text) = value
+                            scoreCount.Item(myRow.SubItems(2).Text) = value
                         Else
-                            Dict.Add(myRow.SubItems(2).Text, 1)
+                            scoreCount.Add(myRow.SubItems(2).Text, 1)
                         End If
 
                     Next
 
                     ' Sort then Reverse gives descending order, so 8, 12, 12 becomes 12, 12, 8.
-                    players.Sort()
-                    players.Reverse()
+                    scoreList.Sort()
+                    scoreList.Reverse()
 
                     Dim prev As Integer = 0
 
@@ -83,19 +83,19 @@ Partial Public Class Form1
                     ' FindItemWithScore returns the first row whose points column holds the
                     ' score. Removing that row right after means a second player with the same
                     ' score finds the next matching row instead of the same one again.
-                    For i As Integer = 0 To players.Count - 1
+                    For i As Integer = 0 To scoreList.Count - 1
 
                         'find row to remove later 
-                        Dim found As ListViewItem = FindItemWithScore(pointsArray, players.Item(i))
+                        Dim found As ListViewItem = FindItemWithScore(listViewTemp, scoreList.Item(i))
 
                         'remove row found above
-                        pointsArray.Items.RemoveAt(found.Index)
+                        listViewTemp.Items.RemoveAt(found.Index)
 
                         ' NumWin counts the distinct scores seen so far, which is the rank of the
                         ' current score. For 12, 12, 9, 7 it goes 1, 1, 2, 3, so with
                         ' TopNumPlayers = 2 the three rows scoring 12, 12 and 9 are kept.
-                        If prev <> CInt(players.Item(i)) Then
-                            prev = CInt(players.Item(i))
+                        If prev <> CInt(scoreList.Item(i)) Then
+                            prev = CInt(scoreList.Item(i))
                             NumWin += 1
                         End If
 
@@ -123,7 +123,7 @@ Partial Public Class Form1
                         ' is used as the key.
                         Dim temp = pair.Split("=")
 
-                        Dim count As Integer = Dict.Item(temp(1).Trim)
+                        Dim count As Integer = scoreCount.Item(temp(1).Trim)
 
                         ' A count above 1 means another row has the same score. Since ranks go by
                         ' distinct score, every row sharing it is in arrList too, so each tied
@@ -178,28 +178,28 @@ Partial Public Class Form1
 
                 Try
 
-                    Dim players As New ArrayList
-                    Dim pointsArray As New ListView
-                    Dim Dict As New Dictionary(Of Integer, Integer)
+                    Dim scoreList As New ArrayList
+                    Dim listViewTemp As New ListView
+                    Dim scoreCount As New Dictionary(Of Integer, Integer)
 
                     For Each myRow As ListViewItem In ListView1.Items
 
-                        players.Add(CInt(myRow.SubItems(2).Text))
+                        scoreList.Add(CInt(myRow.SubItems(2).Text))
 
-                        pointsArray.Items.Add(myRow.Clone)
+                        listViewTemp.Items.Add(myRow.Clone)
 
-                        If Dict.ContainsKey(myRow.SubItems(2).Text) Then
-                            Dim value As Integer = Dict.Item(myRow.SubItems(2).Text)
+                        If scoreCount.ContainsKey(myRow.SubItems(2).Text) Then
+                            Dim value As Integer = scoreCount.Item(myRow.SubItems(2).Text)
                             value += 1
-                            Dict.Item(myRow.SubItems(2).Text) = value
+                            scoreCount.Item(myRow.SubItems(2).Text) = value
                         Else
-                            Dict.Add(myRow.SubItems(2).Text, 1)
+                            scoreCount.Add(myRow.SubItems(2).Text, 1)
                         End If
 
                     Next
 
-                    players.Sort()
-                    players.Reverse()
+                    scoreList.Sort()
+                    scoreList.Reverse()
 
                     Dim prev As Integer = 0
 
@@ -207,16 +207,16 @@ Partial Public Class Form1
 
                     Dim arrList As New List(Of String)
 
-                    For i As Integer = 0 To players.Count - 1
+                    For i As Integer = 0 To scoreList.Count - 1
 
                         'find row to remove later 
-                        Dim found As ListViewItem = FindItemWithScore(pointsArray, players.Item(i))
+                        Dim found As ListViewItem = FindItemWithScore(listViewTemp, scoreList.Item(i))
 
                         'remove row found above
-                        pointsArray.Items.RemoveAt(found.Index)
+                        listViewTemp.Items.RemoveAt(found.Index)
 
-                        If prev <> CInt(players.Item(i)) Then
-                            prev = CInt(players.Item(i))
+                        If prev <> CInt(scoreList.Item(i)) Then
+                            prev = CInt(scoreList.Item(i))
                             NumWin += 1
                         End If
 
@@ -244,7 +244,7 @@ Partial Public Class Form1
 
                         Dim temp = pair.Split("=")
 
-                        Dim count As Integer = Dict.Item(temp(1).Trim)
+                        Dim count As Integer = scoreCount.Item(temp(1).Trim)
 
                         If count > 1 Then
 
@@ -289,28 +289,28 @@ Partial Public Class Form1
 
                 Try
 
-                    Dim players As New ArrayList
-                    Dim pointsArray As New ListView
-                    Dim Dict As New Dictionary(Of Integer, Integer)
+                    Dim scoreList As New ArrayList
+                    Dim listViewTemp As New ListView
+                    Dim scoreCount As New Dictionary(Of Integer, Integer)
 
                     For Each myRow As ListViewItem In ListView1.Items
 
-                        players.Add(CInt(myRow.SubItems(2).Text))
+                        scoreList.Add(CInt(myRow.SubItems(2).Text))
 
-                        pointsArray.Items.Add(myRow.Clone)
+                        listViewTemp.Items.Add(myRow.Clone)
 
-                        If Dict.ContainsKey(myRow.SubItems(2).Text) Then
-                            Dim value As Integer = Dict.Item(myRow.SubItems(2).Text)
+                        If scoreCount.ContainsKey(myRow.SubItems(2).Text) Then
+                            Dim value As Integer = scoreCount.Item(myRow.SubItems(2).Text)
                             value += 1
-                            Dict.Item(myRow.SubItems(2).Text) = value
+                            scoreCount.Item(myRow.SubItems(2).Text) = value
                         Else
-                            Dict.Add(myRow.SubItems(2).Text, 1)
+                            scoreCount.Add(myRow.SubItems(2).Text, 1)
                         End If
 
                     Next
 
-                    players.Sort()
-                    players.Reverse()
+                    scoreList.Sort()
+                    scoreList.Reverse()
 
                     Dim prev As Integer = 0
 
@@ -318,16 +318,16 @@ Partial Public Class Form1
 
                     Dim arrList As New List(Of String)
 
-                    For i As Integer = 0 To players.Count - 1
+                    For i As Integer = 0 To scoreList.Count - 1
 
                         'find row to remove later 
-                        Dim found As ListViewItem = FindItemWithScore(pointsArray, players.Item(i))
+                        Dim found As ListViewItem = FindItemWithScore(listViewTemp, scoreList.Item(i))
 
                         'remove row found above
-                        pointsArray.Items.RemoveAt(found.Index)
+                        listViewTemp.Items.RemoveAt(found.Index)
 
-                        If prev <> CInt(players.Item(i)) Then
-                            prev = CInt(players.Item(i))
+                        If prev <> CInt(scoreList.Item(i)) Then
+                            prev = CInt(scoreList.Item(i))
                             NumWin += 1
                         End If
 
@@ -359,7 +359,7 @@ Partial Public Class Form1
 
                         Dim temp = pair.Split("=")
 
-                        Dim count As Integer = Dict.Item(temp(1).Trim)
+                        Dim count As Integer = scoreCount.Item(temp(1).Trim)
 
                         If count > 1 Then
 
@@ -405,28 +405,28 @@ Partial Public Class Form1
 
                 Try
 
-                    Dim players As New ArrayList
-                    Dim pointsArray As New ListView
-                    Dim Dict As New Dictionary(Of Integer, Integer)
+                    Dim scoreList As New ArrayList
+                    Dim listViewTemp As New ListView
+                    Dim scoreCount As New Dictionary(Of Integer, Integer)
 
                     For Each myRow As ListViewItem In ListView1.Items
 
-                        players.Add(CInt(myRow.SubItems(2).Text))
+                        scoreList.Add(CInt(myRow.SubItems(2).Text))
 
-                        pointsArray.Items.Add(myRow.Clone)
+                        listViewTemp.Items.Add(myRow.Clone)
 
-                        If Dict.ContainsKey(myRow.SubItems(2).Text) Then
-                            Dim value As Integer = Dict.Item(myRow.SubItems(2).Text)
+                        If scoreCount.ContainsKey(myRow.SubItems(2).Text) Then
+                            Dim value As Integer = scoreCount.Item(myRow.SubItems(2).Text)
                             value += 1
-                            Dict.Item(myRow.SubItems(2).Text) = value
+                            scoreCount.Item(myRow.SubItems(2).Text) = value
                         Else
-                            Dict.Add(myRow.SubItems(2).Text, 1)
+                            scoreCount.Add(myRow.SubItems(2).Text, 1)
                         End If
 
                     Next
 
-                    players.Sort()
-                    players.Reverse()
+                    scoreList.Sort()
+                    scoreList.Reverse()
 
                     Dim prev As Integer = 0
 
@@ -434,16 +434,16 @@ Partial Public Class Form1
 
                     Dim arrList As New List(Of String)
 
-                    For i As Integer = 0 To players.Count - 1
+                    For i As Integer = 0 To scoreList.Count - 1
 
                         'find row to remove later 
-                        Dim found As ListViewItem = FindItemWithScore(pointsArray, players.Item(i))
+                        Dim found As ListViewItem = FindItemWithScore(listViewTemp, scoreList.Item(i))
 
                         'remove row found above
-                        pointsArray.Items.RemoveAt(found.Index)
+                        listViewTemp.Items.RemoveAt(found.Index)
 
-                        If prev <> CInt(players.Item(i)) Then
-                            prev = CInt(players.Item(i))
+                        If prev <> CInt(scoreList.Item(i)) Then
+                            prev = CInt(scoreList.Item(i))
                             NumWin += 1
                         End If
 
@@ -463,7 +463,7 @@ Partial Public Class Form1
 
                         Dim temp = pair.Split("=")
 
-                        Dim count As Integer = Dict.Item(temp(1).Trim)
+                        Dim count As Integer = scoreCount.Item(temp(1).Trim)
 
                         If count > 1 Then
 
@@ -510,28 +510,28 @@ Partial Public Class Form1
 
                 Try
 
-                    Dim players As New ArrayList
-                    Dim pointsArray As New ListView
-                    Dim Dict As New Dictionary(Of Integer, Integer)
+                    Dim scoreList As New ArrayList
+                    Dim listViewTemp As New ListView
+                    Dim scoreCount As New Dictionary(Of Integer, Integer)
 
                     For Each myRow As ListViewItem In ListView1.Items
 
-                        players.Add(CInt(myRow.SubItems(2).Text))
+                        scoreList.Add(CInt(myRow.SubItems(2).Text))
 
-                        pointsArray.Items.Add(myRow.Clone)
+                        listViewTemp.Items.Add(myRow.Clone)
 
-                        If Dict.ContainsKey(myRow.SubItems(2).Text) Then
-                            Dim value As Integer = Dict.Item(myRow.SubItems(2).Text)
+                        If scoreCount.ContainsKey(myRow.SubItems(2).Text) Then
+                            Dim value As Integer = scoreCount.Item(myRow.SubItems(2).Text)
                             value += 1
-                            Dict.Item(myRow.SubItems(2).Text) = value
+                            scoreCount.Item(myRow.SubItems(2).Text) = value
                         Else
-                            Dict.Add(myRow.SubItems(2).Text, 1)
+                            scoreCount.Add(myRow.SubItems(2).Text, 1)
                         End If
 
                     Next
 
-                    players.Sort()
-                    players.Reverse()
+                    scoreList.Sort()
+                    scoreList.Reverse()
 
                     Dim prev As Integer = 0
 
@@ -539,16 +539,16 @@ Partial Public Class Form1
 
                     Dim arrList As New List(Of String)
 
-                    For i As Integer = 0 To players.Count - 1
+                    For i As Integer = 0 To scoreList.Count - 1
 
                         'find row to remove later 
-                        Dim found As ListViewItem = FindItemWithScore(pointsArray, players.Item(i))
+                        Dim found As ListViewItem = FindItemWithScore(listViewTemp, scoreList.Item(i))
 
                         'remove row found above
-                        pointsArray.Items.RemoveAt(found.Index)
+                        listViewTemp.Items.RemoveAt(found.Index)
 
-                        If prev <> CInt(players.Item(i)) Then
-                            prev = CInt(players.Item(i))
+                        If prev <> CInt(scoreList.Item(i)) Then
+                            prev = CInt(scoreList.Item(i))
                             NumWin += 1
                         End If
 
@@ -564,7 +564,7 @@ Partial Public Class Form1
 
                         Dim temp = pair.Split("=")
 
-                        Dim count As Integer = Dict.Item(temp(1).Trim)
+                        Dim count As Integer = scoreCount.Item(temp(1).Trim)
 
                         If count > 1 Then
 

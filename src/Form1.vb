@@ -144,7 +144,7 @@ Partial Public Class Form1
     ''' fails with an exception only when it runs.
     ''' </summary>
     Dim names As Object = New ArrayList
-    Dim list As Object = New ArrayList
+    Dim dpWinners As Object = New ArrayList
     Dim rnd As New Random()
     Dim rand As New Random()
     Dim GetHost As String
@@ -162,9 +162,9 @@ Partial Public Class Form1
 
     Private m_SortingColumn As ColumnHeader
     ''' <summary>
-    ''' Keys are case-sensitive here as well, and one key holds only one time, so a later store for
+    ''' Keys are case-sensitive here as well, and one key holds only one total, so a later store for
     ''' the same name replaces the earlier one.
     ''' </summary>
-    Dim dicPlayer As New Dictionary(Of String, Integer)  'person send in, time
+    Dim dicMonthlyScores As New Dictionary(Of String, Integer)  'player name, monthly total
 
 End Class

@@ -8,16 +8,16 @@ Public Class Form5
         My.Settings.Save()
     End Sub
     Private Sub btnGetTokens_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnGetTokens.MouseClick
-        Dim tmp As String = New String(ChrW(0), 32678)
-        Dim RetVal As Integer
+        Dim buffer As String = New String(ChrW(0), 32678)
+        Dim position As Integer
         ' The hidden rich text box is only used to split the fetched text into lines.
-        RichTextBoxJackpot.Text = DapiGetText(tmp, Len(tmp), 5000)
+        RichTextBoxJackpot.Text = DapiGetText(buffer, Len(buffer), 5000)
         ' Reads from the last line upward and stops at the first match, so the most recent
         ' transfer is the one used.
         For i As Integer = (RichTextBoxJackpot.Lines.Length - 1) To 0 Step -1 'read from the bottom up
             Dim line As String = Me.RichTextBoxJackpot.Lines(i)
-            RetVal = line.IndexOf("<system>: You've received")
-            If RetVal <> -1 Then
+            position = line.IndexOf("<system>: You've received")
+            If position <> -1 Then
                 ' Trim removes leading and trailing periods so the last name word does not keep
                 ' the full stop.
                 line = line.Trim("."c)
@@ -27,17 +27,17 @@ Public Class Form5
                 Dim lineText As String() = line.Split(New String() {" "}, StringSplitOptions.None)
                 If lineText.Length < 7 OrElse Not IsNumeric(lineText(3)) Then Continue For
 
-                Dim PaneeTokensAmount As String = lineText(3)
+                Dim tokensAmount As String = lineText(3)
                 ' The control throws for values outside -1000000 to 1000000.
-                NumericUpDownAmountDonated.Value = CInt(PaneeTokensAmount)
+                NumericUpDownAmountDonated.Value = CInt(tokensAmount)
                 Dim AviFirst As String = lineText(6)
                 ' Seven to ten words give a name of one to four words, with at most one of these
                 ' three parts non-empty. More than ten words keep only the first name word.
                 Dim AviMiddle As String = If(lineText.Length = 8, " " & lineText(7), "")
                 Dim AviMiddleMid As String = If(lineText.Length = 9, " " & lineText(7) & " " & lineText(8), "")
                 Dim AviLast As String = If(lineText.Length <> 10, "", " " & lineText(7) & " " & lineText(8) & " " & lineText(9))
-                Dim PaneeName As String = AviFirst & AviMiddle & AviMiddleMid & AviLast
-                TextBoxAvieName.Text = PaneeName
+                Dim senderName As String = AviFirst & AviMiddle & AviMiddleMid & AviLast
+                TextBoxAvieName.Text = senderName
                 Exit For
             End If
         Next

@@ -223,28 +223,28 @@ Public Class Form6
                 End If
                 If Form1.RichTextBox1.Lines(lineSearched).StartsWith("ESP from ") Then
                     ' The name comes before the first colon and the guess after it.
-                    Dim split1 As String() = Form1.RichTextBox1.Lines(lineSearched).Split(":")
-                    If IsNumeric(split1(1).Trim) Then
-                        Dim _num As Integer = CInt(split1(1).Trim)
+                    Dim nameAndNumber As String() = Form1.RichTextBox1.Lines(lineSearched).Split(":")
+                    If IsNumeric(nameAndNumber(1).Trim) Then
+                        Dim number As Integer = CInt(nameAndNumber(1).Trim)
                         ' Nine is the length of "ESP from " including its space.
-                        Dim name As String = (split1(0).Substring(9))
-                        Dim tieLI As ListViewItem = ListViewTiebreaker.Items.Cast(Of ListViewItem)().FirstOrDefault(Function(row) row.Text = name)
+                        Dim name As String = (nameAndNumber(0).Substring(9))
+                        Dim guesser As ListViewItem = ListViewTiebreaker.Items.Cast(Of ListViewItem)().FirstOrDefault(Function(row) row.Text = name)
                         ' Only players already in the list with a guess from 1 to 100 are
                         ' recorded.
-                        If tieLI IsNot Nothing AndAlso (_num >= 1 And _num <= 100) Then
+                        If guesser IsNot Nothing AndAlso (number >= 1 And number <= 100) Then
                             'valid number
-                            If CDbl(tieLI.SubItems(2).Text) = 0 Then
+                            If CDbl(guesser.SubItems(2).Text) = 0 Then
                                 'first time collecting number
-                                tieLI.SubItems.Item(2).Text = CStr(_num)
-                                DapiESP(name, "Number " & _num & " was received! ³", 5000)
+                                guesser.SubItems.Item(2).Text = CStr(number)
+                                DapiESP(name, "Number " & number & " was received! ³", 5000)
                                 Delay(ESPDelay)
 
-                            ElseIf CDbl(tieLI.SubItems(2).Text) <> _num Then
+                            ElseIf CDbl(guesser.SubItems(2).Text) <> number Then
                                 ' A different later number replaces the stored one, while
                                 ' resending the same number is ignored and gets no second
                                 ' confirmation.
-                                tieLI.SubItems.Item(2).Text = CStr(_num)
-                                DapiESP(name, "Number " & _num & " was received! ³", 5000)
+                                guesser.SubItems.Item(2).Text = CStr(number)
+                                DapiESP(name, "Number " & number & " was received! ³", 5000)
                                 Delay(ESPDelay)
 
                             End If

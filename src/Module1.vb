@@ -46,8 +46,8 @@ Module Module1
         Return cipherText
     End Function
 
-    Public Function DecryptSpin(chiperText As String) As String
-        Dim plainText As String = CUtility.Decrypt(chiperText, passPhrase,
+    Public Function DecryptSpin(cipherText As String) As String
+        Dim plainText As String = CUtility.Decrypt(cipherText, passPhrase,
                                            saltValue, hashAlgorithm,
                                            passwordIterations,
                                            initVector, keySize)
