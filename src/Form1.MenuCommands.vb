@@ -49,9 +49,9 @@ Partial Public Class Form1
                         ' throws here, and the whole load stops in the Catch with only the rows read
                         ' so far.
                         fields = newline.Split("|")
-                        row.Text = fields(0).ToString
+                        row.Text = fields(0)
                         ListView2.Items.Add(row)
-                        row.SubItems.Add(fields(1).ToString)
+                        row.SubItems.Add(fields(1))
                     End While
                 End Using
             Catch ex As Exception

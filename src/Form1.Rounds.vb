@@ -371,7 +371,7 @@ Partial Public Class Form1
     Public Function GetWindowText(ByVal WindowHandle As IntPtr) As String
         Dim length As IntPtr = SendMessage(WindowHandle, WM_GETTEXTLENGTH, IntPtr.Zero, IntPtr.Zero)
         Dim buffer As New System.Text.StringBuilder(length.ToInt32 + 1)
-        Dim result_length As IntPtr = SendMessage(WindowHandle, WM_GETTEXT, length.ToInt32 + 1, buffer)
+        SendMessage(WindowHandle, WM_GETTEXT, length.ToInt32 + 1, buffer)
         Return buffer.ToString
     End Function
 
@@ -387,12 +387,9 @@ Partial Public Class Form1
         TalkDelay = My.Settings.TalkDelay
         ESPDelay = My.Settings.ESPDelay
 
-        Dim textBuffer As Object = New String(Chr(0), 32678)
-        RichTextBox1.Text = DapiGetText(CStr(textBuffer), Len(textBuffer), 5000)
+        Dim textBuffer As String = New String(Chr(0), 32678)
+        RichTextBox1.Text = DapiGetText(textBuffer, Len(textBuffer), 5000)
 
-        Dim espCount As Integer = 0
-        Dim spinCount As Integer = 0
-        Dim deckReshuffle As Boolean = False
         Dim j As Integer
         For j = 0 To ListView1.Items.Count - 1
             Dim checkPlayer As String = ListView1.Items(j).Text
@@ -406,7 +403,6 @@ Partial Public Class Form1
                     Exit For
                 ElseIf checkESPString.StartsWith(checkESPText) Then
                     'Found a setup results' ESP from this player.
-                    espCount = espCount + 1
                     Dim checkESPData() As String = checkESPString.Substring(checkESPText.Length).Split("|")
                     Dim decrypted() As String = DecryptSpin(checkESPData(0)).Split("|")
                     If decrypted(4) <> ListView1.Items(j).SubItems(9).Text Then

@@ -47,14 +47,11 @@ Partial Public Class Form1
         TalkDelay = My.Settings.TalkDelay
         ESPDelay = My.Settings.ESPDelay
 
-        Dim buffer As Object
+        Dim buffer As String
         ' The buffer of NUL characters and its own length are passed together to DapiGetText.
         buffer = New String(Chr(0), 32678)
-        Dim count As Integer = 0
-        Dim spinsendcount As Integer = 0
 
 
-        Dim sendstoken As Boolean = False
         RichTextBox1.Text = DapiGetText(buffer, Len(buffer), 5000)
         For jj = 0 To ListView1.Items.Count - 1
 
@@ -81,7 +78,6 @@ Partial Public Class Form1
                 If line.StartsWith(checkESPText) Then
 
 
-                    spinsendcount = spinsendcount + 1
                     Dim payload As String = line.Substring(checkESPText.Length)
                     Dim fields As String()
                     fields = payload.Split("|")
@@ -163,13 +159,10 @@ Partial Public Class Form1
         TalkDelay = My.Settings.TalkDelay
         ESPDelay = My.Settings.ESPDelay
 
-        Dim buffer As Object
+        Dim buffer As String
         buffer = New String(Chr(0), 32678)
-        Dim count As Integer = 0
-        Dim spinsendcount As Integer = 0
 
 
-        Dim sendstoken As Boolean = False
         RichTextBox1.Text = DapiGetText(buffer, Len(buffer), 5000)
         For jj = 0 To ListView1.Items.Count - 1
 
@@ -190,7 +183,6 @@ Partial Public Class Form1
                 If line.StartsWith(checkESPText) Then
 
 
-                    spinsendcount = spinsendcount + 1
 
                     Dim payload As String = line.Substring(checkESPText.Length)
 
@@ -215,7 +207,7 @@ Partial Public Class Form1
                         Exit For
                     End If
 
-                    ListView1.Items(jj).SubItems(4).Text = fields(2).ToString
+                    ListView1.Items(jj).SubItems(4).Text = fields(2)
 
                     If ListView1.Items(jj).SubItems(2).Text <> "" Then
                         ListView1.Items(jj).SubItems(2).Text = CInt(ListView1.Items(jj).SubItems(2).Text) + fields(0)
@@ -359,9 +351,8 @@ Partial Public Class Form1
     ''' column 5.
     ''' </summary>
     Private Sub Check3OfKind(ByVal card As String, ByVal index As Integer)
-        Dim cardstr As String = card
         Dim strArray As String()
-        strArray = cardstr.Split(",")
+        strArray = card.Split(",")
 
         ' With fewer than three cards, or a card shorter than two characters, column 5 is left as
         ' it was.
@@ -718,18 +709,17 @@ Partial Public Class Form1
             fileReader = New System.IO.StreamReader("Monthly.txt")
 
 
-            Dim stringReader As String
-            stringReader = ""
-            stringReader = fileReader.ReadLine()
+            Dim line As String
+            line = fileReader.ReadLine()
 
-            While stringReader IsNot Nothing
+            While line IsNot Nothing
 
-                If stringReader <> "" Then
+                If line <> "" Then
                     Dim result As String()
-                    result = stringReader.Split("|")
+                    result = line.Split("|")
                     Me.dicMonthlyScores.Add(result(0), CInt(result(1)))
                 End If
-                stringReader = fileReader.ReadLine()
+                line = fileReader.ReadLine()
 
             End While
             fileReader.Close()

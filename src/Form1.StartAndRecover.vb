@@ -4,7 +4,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        Dim sCaptionName As [String] = "ProgramName"
+        Dim sCaptionName As String = "ProgramName"
         DapiStart(sCaptionName) 'initialize the dapi
         ' Images, settings and buttons are set up only when this check passes; otherwise the form
         ' reports the missing client and closes.
@@ -219,32 +219,32 @@ Partial Public Class Form1
                     ' Each decrypted line must hold at least 14 fields split on "|": 0 name, 1 to 11
                     ' list columns, 12 the deck text, 13 the last column. Fewer fields make row(n)
                     ' throw, which the Catch reports, and the read stops there.
-                    Dim row As [String]() = decryptline.Split(New Char() {"|"c})
+                    Dim row As String() = decryptline.Split(New Char() {"|"c})
                     'place the lines back into in the list view, players name in item(0)
-                    lvi.Text = row(0).ToString
+                    lvi.Text = row(0)
                     ListView1.Items.Add(lvi)
-                    lvi.SubItems.Add(row(1).ToString) 'players last round points in subitem(1)
-                    lvi.SubItems.Add(row(2).ToString) 'players total points in subitem(2)
-                    lvi.SubItems.Add(row(3).ToString) 'players last round in subitem(3)
+                    lvi.SubItems.Add(row(1)) 'players last round points in subitem(1)
+                    lvi.SubItems.Add(row(2)) 'players total points in subitem(2)
+                    lvi.SubItems.Add(row(3)) 'players last round in subitem(3)
                     ' Each row overwrites the label, so the round of the last line read is the one
                     ' kept. With an empty file the label keeps its earlier text.
-                    lblRound.Text = row(3).ToString
-                    lvi.SubItems.Add(row(4).ToString) 'players trickster
-                    lvi.SubItems.Add(row(5).ToString) 'players duplicates last round
-                    lvi.SubItems.Add(row(6).ToString) 'players duplicates this round
-                    lvi.SubItems.Add(row(7).ToString) 'players duplicates total
-                    lvi.SubItems.Add(row(8).ToString) 'players lost token list
-                    lvi.SubItems.Add(row(9).ToString) 'players got 3 of a kind
-                    lvi.SubItems.Add(row(10).ToString) 'players lost all tokens
+                    lblRound.Text = row(3)
+                    lvi.SubItems.Add(row(4)) 'players trickster
+                    lvi.SubItems.Add(row(5)) 'players duplicates last round
+                    lvi.SubItems.Add(row(6)) 'players duplicates this round
+                    lvi.SubItems.Add(row(7)) 'players duplicates total
+                    lvi.SubItems.Add(row(8)) 'players lost token list
+                    lvi.SubItems.Add(row(9)) 'players got 3 of a kind
+                    lvi.SubItems.Add(row(10)) 'players lost all tokens
 
-                    lvi.SubItems.Add(row(11).ToString) 'players updated cards
+                    lvi.SubItems.Add(row(11)) 'players updated cards
                     ' Field 13 is placed straight after field 11, so the list view columns skip the
                     ' deck field.
-                    lvi.SubItems.Add(row(13).ToString) 'players spydar
+                    lvi.SubItems.Add(row(13)) 'players spydar
                     ' The deck is keyed by player name, so a repeated name in the file makes Add throw
                     ' and ends the read at that line. Field 12 goes only into this dictionary, never
                     ' into the list view.
-                    dicPlayerDeck.Add(row(0).ToString(), New DeckOfCards(row(12).ToString))
+                    dicPlayerDeck.Add(row(0), New DeckOfCards(row(12)))
                 Loop
             End Using
         Catch ex As Exception
@@ -285,8 +285,6 @@ Partial Public Class Form1
         End If
         If AutoActive = "No" Then
             PauseAndResumeToolStripMenuItem.Enabled = False
-        End If
-        If lblRound.Text = lblRounds.Text Then
         End If
         StopTheBusLastCharacter = My.Settings.LastCharacter
 
@@ -383,7 +381,7 @@ Partial Public Class Form1
 
         'read host name out of the chat window
 
-        Dim buffer As Object = New [String](Chr(0), 32678)
+        Dim buffer As String = New String(Chr(0), 32678)
         ' A buffer of 32678 NUL characters is passed with its length; the text returned replaces
         ' the box so its Lines can be searched.
         RichTextBox1.Text = DapiGetText(buffer, Len(buffer), 5000)
@@ -394,7 +392,6 @@ Partial Public Class Form1
         Dim position As Integer
         ' With no chat text this is -1 and the loop does not run.
         Dim lastLine = RichTextBox1.Lines.Length - 1
-        Dim match As Boolean
         ' Scanning runs from the newest chat line back, so the latest welcome line decides the
         ' host. Host is always set from speaker, so the comparison always holds and the
         ' loop stops at the first match found.
@@ -405,15 +402,13 @@ Partial Public Class Form1
             If position <> -1 Then
                 'get the host name
                 nameAndText = line.Split(New Char() {":"c})
-                speaker = nameAndText(0).Substring(0)
-                match = False
+                speaker = nameAndText(0)
                 Dim host As String = speaker
                 My.Settings.HostName = host
                 My.Settings.Save()
                 DapiSpeak("Your Host is " & host, 5000)
                 Delay(TalkDelay)
                 If speaker = host Then
-                    match = True
                     Exit For
                 End If
             End If
@@ -435,7 +430,7 @@ Partial Public Class Form1
         Delay(TalkDelay)
 
         'read host name out of the chat window
-        Dim buffer As Object = New [String](Chr(0), 32678)
+        Dim buffer As String = New String(Chr(0), 32678)
         RichTextBox1.Text = DapiGetText(buffer, Len(buffer), 5000)
         Dim line As String
         Dim nameAndText As String()
@@ -443,7 +438,6 @@ Partial Public Class Form1
         Dim keyword As String = "** Welcome to the Game of Stop the Bus **"
         Dim position As Integer
         Dim lastLine = RichTextBox1.Lines.Length - 1
-        Dim match As Boolean
         btnGetRegisters.Select()
         For i = lastLine To 0 Step -1
             line = RichTextBox1.Lines(i)
@@ -452,8 +446,7 @@ Partial Public Class Form1
             If position <> -1 Then
                 'get the host name
                 nameAndText = line.Split(New Char() {":"c})
-                speaker = nameAndText(0).Substring(0)
-                match = False
+                speaker = nameAndText(0)
                 Dim host As String = speaker
                 ' The host is announced only before round 5, and unlike Start Game it is not saved
                 ' here.
@@ -462,7 +455,6 @@ Partial Public Class Form1
                     Delay(TalkDelay)
                 End If
                 If speaker = host Then
-                    match = True
                     Exit For
                 End If
             End If
@@ -501,7 +493,7 @@ Partial Public Class Form1
         Delay(TalkDelay)
 
         'read host name out of the chat window
-        Dim buffer As Object = New [String](Chr(0), 32678)
+        Dim buffer As String = New String(Chr(0), 32678)
         RichTextBox1.Text = DapiGetText(buffer, Len(buffer), 5000)
         Dim line As String
         Dim nameAndText As String()
@@ -509,7 +501,6 @@ Partial Public Class Form1
         Dim keyword As String = "** Welcome to the Game of Stop the Bus **"
         Dim position As Integer
         Dim lastLine = RichTextBox1.Lines.Length - 1
-        Dim match As Boolean
         btnGetRegisters.Select()
         For i = lastLine To 0 Step -1
             line = RichTextBox1.Lines(i)
@@ -518,15 +509,13 @@ Partial Public Class Form1
             If position <> -1 Then
                 'get the host name
                 nameAndText = line.Split(New Char() {":"c})
-                speaker = nameAndText(0).Substring(0)
-                match = False
+                speaker = nameAndText(0)
                 Dim host As String = speaker
                 If eachRound < 5 Then
                     DapiSpeak("Your Host is " & host, 5000)
                     Delay(TalkDelay)
                 End If
                 If speaker = host Then
-                    match = True
                     Exit For
                 End If
             End If

@@ -135,11 +135,10 @@ Partial Public Class Form1
                             DapiSpeak(buffer, 5000)
                             Delay(TalkDelay)
 
-                            Dim temps = pair.Split("=")
                             ' Each tied player goes in as name, score and a starting 0. CInt turns
                             ' the score back into plain digits without leading zeros before it is
                             ' stored as text. Form6 here is the default form instance.
-                            Form6.ListViewTiebreaker.Items.Add(New ListViewItem(New String() {Trim(temps(0)), CInt(Trim(temps(1))), 0}))
+                            Form6.ListViewTiebreaker.Items.Add(New ListViewItem(New String() {Trim(temp(0)), CInt(Trim(temp(1))), 0}))
 
 
                         Else
@@ -253,8 +252,7 @@ Partial Public Class Form1
                             DapiSpeak(buffer, 5000)
                             Delay(TalkDelay)
 
-                            Dim temps = pair.Split("=")
-                            Form6.ListViewTiebreaker.Items.Add(New ListViewItem(New String() {Trim(temps(0)), CInt(Trim(temps(1))), 0}))
+                            Form6.ListViewTiebreaker.Items.Add(New ListViewItem(New String() {Trim(temp(0)), CInt(Trim(temp(1))), 0}))
 
 
                         Else
@@ -368,8 +366,7 @@ Partial Public Class Form1
                             DapiSpeak(buffer, 5000)
                             Delay(TalkDelay)
 
-                            Dim temps = pair.Split("=")
-                            Form6.ListViewTiebreaker.Items.Add(New ListViewItem(New String() {Trim(temps(0)), CInt(Trim(temps(1))), 0}))
+                            Form6.ListViewTiebreaker.Items.Add(New ListViewItem(New String() {Trim(temp(0)), CInt(Trim(temp(1))), 0}))
 
 
                         Else
@@ -472,8 +469,7 @@ Partial Public Class Form1
                             DapiSpeak(buffer, 5000)
                             Delay(TalkDelay)
 
-                            Dim temps = pair.Split("=")
-                            Form6.ListViewTiebreaker.Items.Add(New ListViewItem(New String() {Trim(temps(0)), CInt(Trim(temps(1))), 0}))
+                            Form6.ListViewTiebreaker.Items.Add(New ListViewItem(New String() {Trim(temp(0)), CInt(Trim(temp(1))), 0}))
 
 
                         Else
@@ -573,8 +569,7 @@ Partial Public Class Form1
                             DapiSpeak(buffer, 5000)
                             Delay(TalkDelay)
 
-                            Dim temps = pair.Split("=")
-                            Form6.ListViewTiebreaker.Items.Add(New ListViewItem(New String() {Trim(temps(0)), CInt(Trim(temps(1))), 0}))
+                            Form6.ListViewTiebreaker.Items.Add(New ListViewItem(New String() {Trim(temp(0)), CInt(Trim(temp(1))), 0}))
 
 
                         Else

@@ -72,8 +72,8 @@ Public Class Form3
         NumericUpDownRounds.Value = My.Settings.Rounds
         NumericUpDownTalkDelay.Value = CDec(My.Settings.TalkDelay)
         NumericUpDownESPDelay.Value = CDec(My.Settings.ESPDelay)
-        NumericUpDownPooferSpin.Value = CInt(My.Settings.PooferSpin)
-        NumericUpDownTopPlayers.Value = CInt(My.Settings.TopNumPlayers)
+        NumericUpDownPooferSpin.Value = My.Settings.PooferSpin
+        NumericUpDownTopPlayers.Value = My.Settings.TopNumPlayers
         NumericUpDownAutoCountdown.Value = My.Settings.AutoCount
         ComboBoxAutoCountdown.Text = My.Settings.AutoCountEnabled
         ComboBoxTimerEnabled.Text = My.Settings.TimerEnabled

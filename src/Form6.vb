@@ -158,26 +158,14 @@ Public Class Form6
         btnDrawNumber.Enabled = True
         btnDrawNumber.Select()
 
-        Dim strChatBuffer As Object
+        Dim strChatBuffer As String
 
         ' Reads over 256 characters
-        strChatBuffer = New [String](Chr(0), 32678)
+        strChatBuffer = New String(Chr(0), 32678)
 
         '--------- over 256 characters ---
-        Form1.RichTextBox1.Text = DapiGetText(CStr(strChatBuffer), Len((strChatBuffer)), 5000)
+        Form1.RichTextBox1.Text = DapiGetText(strChatBuffer, Len(strChatBuffer), 5000)
         ' Extracts all Chat Messages into the RichTextBox
-
-        Dim currLine As String
-        Dim totalTextLines As Integer = Form1.RichTextBox1.Lines.Count
-
-        For i As Integer = Form1.RichTextBox1.Lines.Count - 1 To 0 Step -1
-            'get last user once lines match
-            currLine = Form1.RichTextBox1.Lines(i)
-            If currLine.Contains("* Starting Tiebreaker *") Then
-                Exit For
-            End If
-            totalTextLines -= 1
-        Next
 
         'line that you find the name after Starting Tiebreaker
         'work backwards
@@ -227,7 +215,7 @@ Public Class Form6
                     If IsNumeric(nameAndNumber(1).Trim) Then
                         Dim number As Integer = CInt(nameAndNumber(1).Trim)
                         ' Nine is the length of "ESP from " including its space.
-                        Dim name As String = (nameAndNumber(0).Substring(9))
+                        Dim name As String = nameAndNumber(0).Substring(9)
                         Dim guesser As ListViewItem = ListViewTiebreaker.Items.Cast(Of ListViewItem)().FirstOrDefault(Function(row) row.Text = name)
                         ' Only players already in the list with a guess from 1 to 100 are
                         ' recorded.

@@ -10,7 +10,6 @@ Module Module1
         Const OneSec = 1.1574074074074073E-05
 
         Dim dblWaitTil As Date
-        Now.AddSeconds(OneSec)
         dblWaitTil = Now.AddSeconds(OneSec).AddSeconds(dblSecs)
         Do Until Now > dblWaitTil
             Application.DoEvents()
