@@ -223,24 +223,24 @@ Partial Public Class Form1
                     'place the lines back into in the list view, players name in item(0)
                     lvi.Text = row(0)
                     ListView1.Items.Add(lvi)
-                    lvi.SubItems.Add(row(1)) 'players last round points in subitem(1)
+                    lvi.SubItems.Add(row(1)) 'players bus fare tokens in subitem(1)
                     lvi.SubItems.Add(row(2)) 'players total points in subitem(2)
-                    lvi.SubItems.Add(row(3)) 'players last round in subitem(3)
+                    lvi.SubItems.Add(row(3)) 'players last round dealt in subitem(3)
                     ' Each row overwrites the label, so the round of the last line read is the one
                     ' kept. With an empty file the label keeps its earlier text.
                     lblRound.Text = row(3)
-                    lvi.SubItems.Add(row(4)) 'players trickster
-                    lvi.SubItems.Add(row(5)) 'players duplicates last round
-                    lvi.SubItems.Add(row(6)) 'players duplicates this round
-                    lvi.SubItems.Add(row(7)) 'players duplicates total
-                    lvi.SubItems.Add(row(8)) 'players lost token list
-                    lvi.SubItems.Add(row(9)) 'players got 3 of a kind
-                    lvi.SubItems.Add(row(10)) 'players lost all tokens
+                    lvi.SubItems.Add(row(4)) 'players cards
+                    lvi.SubItems.Add(row(5)) 'players 3-of-a-kind this round
+                    lvi.SubItems.Add(row(6)) 'players last spin sent
+                    lvi.SubItems.Add(row(7)) 'players sent in results
+                    lvi.SubItems.Add(row(8)) 'players stopped the bus
+                    lvi.SubItems.Add(row(9)) 'round's last character
+                    lvi.SubItems.Add(row(10)) 'players three round cards
 
-                    lvi.SubItems.Add(row(11)) 'players updated cards
+                    lvi.SubItems.Add(row(11)) 'players points this round
                     ' Field 13 is placed straight after field 11, so the list view columns skip the
                     ' deck field.
-                    lvi.SubItems.Add(row(13)) 'players spydar
+                    lvi.SubItems.Add(row(13)) 'players 3-of-a-kind total
                     ' The deck is keyed by player name, so a repeated name in the file makes Add throw
                     ' and ends the read at that line. Field 12 goes only into this dictionary, never
                     ' into the list view.
