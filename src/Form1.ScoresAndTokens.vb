@@ -151,8 +151,7 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Same scan and rules as CheckSends. The differences are that it stores the card string
-    ''' through ToString and ends with CheckAllSent2.
+    ''' Same scan and rules as CheckSends. The difference is that it ends with CheckAllSent2.
     ''' </summary>
     Sub CheckSends2()
 
